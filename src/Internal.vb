@@ -1,0 +1,39 @@
+''' <summary>
+''' Dim fields inside a Structure are Public; Friend only keeps the type inside this assembly.
+''' </summary>
+Friend Structure RaceData
+    Dim DisplayName As String
+    Dim InternalName As String
+    Dim DataPath As String
+    Dim ShortPath As String
+End Structure
+
+Friend Structure WDBInfo
+    Dim DisplayID As Integer
+    Dim ModelLeft As String
+    Dim ModelRight As String
+    Dim TextureLeft As String
+    Dim TextureRight As String
+End Structure
+
+Structure RealInfoStruct
+    Dim Name As String
+    Dim Model As String
+    Dim BLP As String
+End Structure
+
+Structure XMLSave
+    Dim Name As String
+    Dim Value As String
+End Structure
+
+Structure Mount
+    Dim ShortName As String
+    Dim Path As String
+    Dim Loc As String
+    Dim HasBlps As Boolean
+    ''' <summary>
+    ''' Nothing until assigned, whatever HasBlps says.
+    ''' </summary>
+    Dim BLPs() As BLP
+End Structure
