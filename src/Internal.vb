@@ -37,3 +37,29 @@ Structure Mount
     ''' </summary>
     Dim BLPs() As BLP
 End Structure
+
+Structure BLP
+    Dim Name As String
+    Dim Path As String
+End Structure
+
+Structure ItemInfo
+    Dim Name As String
+    Dim DisplayID As Integer
+    Dim Model As String
+    Dim BLP As String
+End Structure
+
+Structure ItemCol
+    Dim Ammo() As ItemInfo
+    Dim Head() As ItemInfo
+    Dim Shield() As ItemInfo
+    Dim Shoulder() As ItemInfo
+    Dim Weapon() As ItemInfo
+End Structure
+
+Structure DBCInfo
+    Dim Name As String
+    Dim ItemId As Integer
+    Dim OrginalID As Integer
+End Structure

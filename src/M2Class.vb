@@ -52,7 +52,7 @@ Public Class M2Class
             GetAttachmentLookup()
             ' In a single-line If every statement after Then belongs to it, so GetBounding also
             ' runs only when LoadVertices is set.
-            If LoadVertices Then GetVertices() : GetBounding()
+            If LoadVertices Then GetVertices() : GetBounding() : GetViews()
             bStream.Close()
         Else
             'Error, file not found.
@@ -81,7 +81,7 @@ Public Class M2Class
             SetAttachmentLookup()
             SetBones(SaveAnimations, SaveAnimationData)
             ' As when loading, SetBounding runs only when SaveVertices is set.
-            If SaveVertices Then SetVertices() : SetBounding()
+            If SaveVertices Then SetVertices() : SetBounding() : SetViews()
             bStream.Close()
         Else
             'Error File doesn't exist

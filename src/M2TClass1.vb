@@ -1,5 +1,6 @@
 Imports MTV3D65
 Module M2TClass1
+    Public MyM2File As M2Class
     ''' <summary>
     ''' Adds a new root node for one model file and fills its seven sections in a fixed order.
     ''' Existing roots are never cleared, so loading several models stacks them in the same tree.

@@ -91,3 +91,36 @@ Public Structure MOLTlights
     Public Color As cARGB
     Public Position As XYZ
 End Structure
+
+Public Structure ChunkInfo
+    Public Offset As Integer
+    Public Size As Integer
+End Structure
+
+Public Structure IntValue
+    Public Value As Integer
+    Public Offset As Integer
+End Structure
+
+Public Structure Int16Stuct
+    Public Value As Int16
+    Public Offset As Integer
+End Structure
+
+Public Structure ByteValue
+    Public Value As Byte
+    Public Offset As Integer
+End Structure
+
+''' <summary>
+''' The raw bytes of one animation block's int, timestamp and value arrays.
+''' </summary>
+Public Structure BlockStruct
+    Public Int As ByteBlock
+    Public TimeStamp As ByteBlock
+    Public Value As ByteBlock
+End Structure
+
+Public Structure ByteBlock
+    Public ByteData() As Byte
+End Structure
