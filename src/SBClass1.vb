@@ -28,10 +28,10 @@ Module SBClass1
         Dim ContentFolder As String = Path.GetDirectoryName(Application.ExecutablePath) & "\Data\DBC\"
         ' Loading stops at the first missing file, and the result is True either way. Tables
         ' loaded before that point keep their new contents.
-        If CheckForMissingFile(ContentFolder & "map.dbc", True) = False Then Return myTemp
+        If CheckForMissingFile(ContentFolder & "Map.dbc", True) = False Then Return myTemp
         ' The map table goes first because FixArrays and LoadName need MapData to turn map ids
         ' into names.
-        Populate(ContentFolder & "map.dbc", "map")
+        Populate(ContentFolder & "Map.dbc", "map")
         Dim LightDBC As String = GlobalFunctions.CapIt(MainPath)
 
         If CheckForMissingFile(LightDBC & "Light.dbc", isFatal) = False Then Return myTemp

@@ -91,7 +91,7 @@ Module SBPreview
 
                 If IO.File.Exists(FileName) = True Then
                     System.Windows.Forms.Application.DoEvents()
-                    jPic = Image.FromFile(FileName)
+                    jPic = Image.FromStream(IO.File.OpenRead(FileName))
                     PlaceHolder.DrawImage(jPic, Loc.X, Loc.Y, TileSize, TileSize)
                 End If
 

@@ -221,9 +221,10 @@ Public Class SBfrm
         ' Order matters: the tables are written first, then packed into the archive, then the
         ' archive is tagged. TotalChanges is cleared once the archive has been made.
         IntSave(SavePath, "")
+        Dim PatchFile As String = CapIt(SavePath) & "patch-" & FindAnyPatch(SavePath) & ".mpq"
         MakeMpq(SavePath)
         TotalChanges = 0
-        TagMpq(SavePath)
+        TagMpq(PatchFile)
         YourDone()
     End Sub
     Private Sub DeleteBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteBT.Click

@@ -100,4 +100,76 @@ Friend Module WMOClass
         GetMOLT(tFile, MyWMORoot)
 
     End Sub
+
+    ''' <summary>
+    ''' The seven counts open the MOHD chunk, one Int32 each.
+    ''' </summary>
+    Public Sub GetMOHD(ByVal tFile As String, ByRef MyWMORoot As WMORoot)
+        Dim FStream As New FileStream(tFile, FileMode.Open, FileAccess.Read)
+        Dim BR As New BinaryReader(FStream)
+        FStream.Position = MyWMORoot.MOHD.Offset
+        With MyWMORoot.MOHD
+            .nTextures = ReadIntValue(BR)
+            .nGroups = ReadIntValue(BR)
+            .nPortals = ReadIntValue(BR)
+            .nLights = ReadIntValue(BR)
+            .nModels = ReadIntValue(BR)
+            .nDoodads = ReadIntValue(BR)
+            .nSets = ReadIntValue(BR)
+        End With
+        FStream.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Each light is 48 bytes: its colour at +4, stored B, G, R, A, and its position at +8.
+    ''' </summary>
+    Public Sub GetMOLT(ByVal tFile As String, ByRef MyWMORoot As WMORoot)
+        Dim FStream As New FileStream(tFile, FileMode.Open, FileAccess.Read)
+        Dim BR As New BinaryReader(FStream)
+        ReDim MyWMORoot.MOLT.Lights(MyWMORoot.MOLT.Size \ 48 - 1)
+        For I As Integer = 0 To UBound(MyWMORoot.MOLT.Lights)
+            FStream.Position = MyWMORoot.MOLT.Offset + I * 48 + 4
+            With MyWMORoot.MOLT.Lights(I)
+                .Color.B = ReadByteValue(BR)
+                .Color.G = ReadByteValue(BR)
+                .Color.R = ReadByteValue(BR)
+                .Color.A = ReadByteValue(BR)
+                .Position.X = ReadSingleValue(BR)
+                .Position.Y = ReadSingleValue(BR)
+                .Position.Z = ReadSingleValue(BR)
+            End With
+        Next
+        FStream.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes a light's colour bytes and position back at the offsets GetMOLT read them from.
+    ''' </summary>
+    Public Sub SaveMOLT(ByVal tFile As String, ByVal MyLight As MOLTlights)
+        Dim FStream As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        Dim BW As New BinaryWriter(FStream)
+        For Each tByte As ByteValue In {MyLight.Color.B, MyLight.Color.G, MyLight.Color.R, MyLight.Color.A}
+            FStream.Position = tByte.Offset
+            BW.Write(tByte.Value)
+        Next
+        FStream.Close()
+        SaveSingle(MyLight.Position.X.Value, MyLight.Position.X.Offset, tFile)
+        SaveSingle(MyLight.Position.Y.Value, MyLight.Position.Y.Offset, tFile)
+        SaveSingle(MyLight.Position.Z.Value, MyLight.Position.Z.Offset, tFile)
+    End Sub
+
+    Private Function ReadIntValue(ByVal BR As BinaryReader) As IntValue
+        ReadIntValue.Offset = BR.BaseStream.Position
+        ReadIntValue.Value = BR.ReadInt32
+    End Function
+
+    Private Function ReadByteValue(ByVal BR As BinaryReader) As ByteValue
+        ReadByteValue.Offset = BR.BaseStream.Position
+        ReadByteValue.Value = BR.ReadByte
+    End Function
+
+    Private Function ReadSingleValue(ByVal BR As BinaryReader) As SingleValue
+        ReadSingleValue.Offset = BR.BaseStream.Position
+        ReadSingleValue.Value = BR.ReadSingle
+    End Function
 End Module

@@ -1,0 +1,85 @@
+Public Class LightTests
+    ''' <summary>
+    ''' Writes a DBC table: the WDBC header (records, fields, record size, string block size), the
+    ''' records of 4-byte fields (Nothing as 0), then a string block holding only its leading NUL.
+    ''' </summary>
+    Private Sub MakeDBC(ByVal FileName As String, ByVal ParamArray Records()() As Object)
+        Dim w As New BinaryWriter(File.Create(FileName))
+        w.Write("WDBC".ToCharArray) : w.Write(Records.Length) : w.Write(Records(0).Length) : w.Write(Records(0).Length * 4) : w.Write(1)
+        For Each Record As Object() In Records
+            For Each v As Object In Record
+                If TypeOf v Is Single Then w.Write(CSng(v)) Else w.Write(CUInt(v))
+            Next
+        Next
+        w.Write(CByte(0))
+        w.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes and loads the three light tables in Folder: one light, one params row, and a band per
+    ''' list of time, colour, time, colour... (times from field 2, colours from field 19, as the
+    ''' program lays them).
+    ''' </summary>
+    Private Sub MakeLightTables(ByVal Folder As String, ByVal ParamArray Bands()() As UInteger)
+        MakeDBC(Path.Combine(Folder, "Light.dbc"), New Object() {1, 0, 1.0F, 2.0F, 3.0F, 4.0F, 5.0F, 1})
+        MakeDBC(Path.Combine(Folder, "LightParams.dbc"), New Object() {1, 0, 0, 0, 0.5F, 0.25F, 0, 0.75F})
+        Dim Rows As New List(Of Object())
+        For i As Integer = 0 To Bands.Length - 1
+            Dim Row(33) As Object
+            Row(0) = i + 1 : Row(1) = Bands(i).Length \ 2
+            For j As Integer = 0 To Bands(i).Length \ 2 - 1
+                Row(2 + j) = Bands(i)(2 * j) : Row(19 + j) = Bands(i)(2 * j + 1)
+            Next
+            Rows.Add(Row)
+        Next
+        MakeDBC(Path.Combine(Folder, "LightIntBand.dbc"), Rows.ToArray)
+        Populate(Path.Combine(Folder, "Light.dbc"), "light")
+        Populate(Path.Combine(Folder, "LightIntBand.dbc"), "lightint")
+        Populate(Path.Combine(Folder, "LightParams.dbc"), "lightpar")
+    End Sub
+
+    ''' <summary>
+    ''' The LightIntBand.dbc packed in the archive; record i starts at 20 + 136 * i.
+    ''' </summary>
+    Private Function PackedBands(ByVal Mpq As String) As Byte()
+        Dim Out As String = Path.GetTempFileName()
+        StormMain.MPQExtractFile(Mpq, "DBFilesClient\LightIntBand.dbc", Out)
+        Return File.ReadAllBytes(Out)
+    End Function
+
+    <Fact>
+    Sub DayNightHoldsEveryBandAtTheColourInEffectAtNoon()
+        Dim Folder As String = NewGlobalPath()
+        ' Noon is 1440: the 6 AM pair holds in the first band; the second starts later, so its
+        ' 8 PM pair from the day before holds.
+        MakeLightTables(Folder, {0UI, &HFF000001UI, 720UI, &HFF000002UI, 2160UI, &HFF000003UI}, {1800UI, &HFF00000AUI, 2400UI, &HFF00000BUI})
+        Dim f As New DNCfrm
+        f.HourBox.Text = "12" : f.MinBox.Text = "00" : f.AmPmBox.Text = "PM"
+        f.HoldTime(ConvertFromTime(f.HourBox, f.MinBox, f.AmPmBox))
+        IntSave(Folder, "")
+        MakeMpq(Folder)
+
+        Dim Bands() As Byte = PackedBands(Path.Combine(Folder, "patch-a.mpq"))
+        Assert.Equal(1, BitConverter.ToInt32(Bands, 20 + 4))
+        Assert.Equal(&HFF000002UI, BitConverter.ToUInt32(Bands, 20 + 76))
+        Assert.Equal(1, BitConverter.ToInt32(Bands, 156 + 4))
+        Assert.Equal(&HFF00000BUI, BitConverter.ToUInt32(Bands, 156 + 76))
+    End Sub
+
+    <Fact>
+    Sub SkyBoxSaveWritesTheEditsIntoTheNamedFolderAndPacksThemUnderTheNextLetter()
+        Dim Folder As String = Path.Combine(NewGlobalPath(), "Sky")
+        Directory.CreateDirectory(Folder)
+        MakeLightTables(Folder, {720UI, &HFFFF0000UI})
+        File.WriteAllText(Path.Combine(Folder, "patch-a.mpq"), "")
+        AddColor(1, 1440, &HFF00FF00UI)
+        DeleteColor(1, 0)
+        IntSave(Path.GetDirectoryName(Folder), "Sky")
+        MakeMpq(Folder)
+
+        Dim Bands() As Byte = PackedBands(Path.Combine(Folder, "patch-b.mpq"))
+        Assert.Equal(1, BitConverter.ToInt32(Bands, 20 + 4))
+        Assert.Equal(1440, BitConverter.ToInt32(Bands, 20 + 8))
+        Assert.Equal(&HFF00FF00UI, BitConverter.ToUInt32(Bands, 20 + 76))
+    End Sub
+End Class
