@@ -38,7 +38,7 @@ Public Class PEFrm
         PEClass1.ParticalM2.M2File.Particles(tIndex).ParticleRotation.Value = CType(Rotationtxt.Text, Single)
         PEClass1.ParticalM2.M2File.Particles(tIndex).TextureID.Value = CType(TextureIDtxt.Text, Integer)
         PEClass1.ParticalM2.M2File.Particles(tIndex).BlendingMode.Value = CType(Blendingtxt.Text, Integer)
-        Emittertxt.Text = PEClass1.ParticalM2.M2File.Particles(tIndex).EmitterType.Value
+        PEClass1.ParticalM2.M2File.Particles(tIndex).EmitterType.Value = CType(Emittertxt.Text, Integer)
         PEClass1.ParticalM2.M2File.Particles(tIndex).ParticleSizes(0).Value = CType(SizeA.Text, Single)
         PEClass1.ParticalM2.M2File.Particles(tIndex).ParticleSizes(1).Value = CType(SizeB.Text, Single)
         PEClass1.ParticalM2.M2File.Particles(tIndex).ParticleSizes(2).Value = CType(SizeC.Text, Single)
