@@ -339,8 +339,8 @@ Public Class ModelViewer
         Next
         fs.Position = OffSetIndicies
         Dim sx, sy As Integer
-        ' The index header is six Int32 values: the third is the index count and the fourth its
-        ' data offset. The rest are skipped.
+        ' The index header is six Int32 values: the vertex index list's count and offset, then the
+        ' triangle list's count and offset. The rest are skipped.
         NumOfIndicies = br.ReadInt32()
         sy = br.ReadInt32()
         sx = br.ReadInt32()
@@ -348,6 +348,10 @@ Public Class ModelViewer
 
         Useless = br.ReadInt32()
         Useless = br.ReadInt32()
+        ' Each triangle entry points into the vertex index list, which points to the vertex.
+        Dim tLookup(NumOfIndicies) As Integer
+        fs.Position = sy
+        For tCounter = 0 To NumOfIndicies - 1 : tLookup(tCounter) = br.ReadUInt16() : Next
         fs.Position = DataOffSet
         ' Three Int16 indices per triangle, so 36 indices give 12 triangles.
         ReDim tIndex((sx / 3), 3)
@@ -359,9 +363,9 @@ Public Class ModelViewer
             Ver2 = br.ReadInt16()
             Ver3 = br.ReadInt16()
 
-            tIndex(tCounter, 1) = Ver1
-            tIndex(tCounter, 2) = Ver2
-            tIndex(tCounter, 3) = Ver3
+            tIndex(tCounter, 1) = tLookup(Ver1)
+            tIndex(tCounter, 2) = tLookup(Ver2)
+            tIndex(tCounter, 3) = tLookup(Ver3)
             tCounter += 1
 
 
