@@ -38,7 +38,7 @@ Module WDBClass1
         LockForm.Text = LangClass1.GetLangValue("Loading")
         LockForm.Enabled = False
 
-        f = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Data\WDB\"
+        f = GlobalFunctions.GlobalPath & "\Data\WDB\"
 
         z = f & "Data.txt"
         fs = New System.IO.FileStream(tFile, System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite)
