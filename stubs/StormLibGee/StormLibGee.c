@@ -10,6 +10,7 @@
 #include <dlfcn.h>
 #include <dirent.h>
 #include <errno.h>
+#include <fcntl.h>
 #include <limits.h>
 #include <stdint.h>
 #include <stdio.h>
@@ -39,9 +40,18 @@ static __typeof__(Storm_SFileAddFile) *pAdd;
 static __typeof__(SFileCreateArchive) *pCreate;
 static __typeof__(GetLastError) *pError;
 static HANDLE table[256];                /* handle n is table[n]; 0 is no handle */
+static int stdin_copy = -1;
+
+/* libstorm 9.22 closes descriptor 0 when an open fails (a handle left zeroed) and may then put an
+ * archive there; once nothing holds it, 0 is stdin again, as the Mono runtime expects. */
+static int fix0(int r) {
+    if (stdin_copy >= 0 && fcntl(0, F_GETFD) == -1) dup2(stdin_copy, 0);
+    return r;
+}
 
 static int load(void) {
     static void *lib;
+    if (stdin_copy < 0) stdin_copy = fcntl(0, F_DUPFD_CLOEXEC, 3);
     if (!lib && !(lib = dlopen("libstorm.so.9", RTLD_NOW | RTLD_LOCAL | RTLD_DEEPBIND))
              && !(lib = dlopen("libstorm.so", RTLD_NOW | RTLD_LOCAL | RTLD_DEEPBIND))) return 0;
     pOpen = dlsym(lib, "SFileOpenArchive"); pClose = dlsym(lib, "SFileCloseArchive");
@@ -103,15 +113,15 @@ int32_t SFileOpenArchive(const char *szMpqName, int32_t dwPriority, int32_t dwFl
     *phMPQ = 0;
     if (!load()) return 0;
     local(szMpqName, path);
-    if (!pOpen(path, dwPriority, flags, &h) && !pOpen(path, dwPriority, flags | MPQ_OPEN_READ_ONLY, &h)) return 0;
-    return keep(h, phMPQ);
+    if (!pOpen(path, dwPriority, flags, &h) && !pOpen(path, dwPriority, flags | MPQ_OPEN_READ_ONLY, &h)) return fix0(0);
+    return fix0(keep(h, phMPQ));
 }
 
 int32_t SFileCloseArchive(int32_t hMPQ) {
     HANDLE h = find(hMPQ);
     if (!h) return 0;
     table[hMPQ] = NULL;
-    return pClose(h) ? 1 : 0;
+    return fix0(pClose(h) ? 1 : 0);
 }
 
 int32_t SFileExtractFile(int32_t hMpq, const char *szToExtract, const char *szExtracted) {
@@ -129,10 +139,10 @@ int32_t SFileCreateArchiveEx(const char *szMpqName, int32_t dwCreationDispositio
     if (!load()) return 0;
     exists = access(local(szMpqName, path), F_OK) == 0;
     if (exists && (how == OPEN_EXISTING || how == OPEN_ALWAYS))
-        return pOpen(path, 0, 0, &h) ? keep(h, phMPQ) : 0;
+        return fix0(pOpen(path, 0, 0, &h) ? keep(h, phMPQ) : 0);
     if ((exists && how == CREATE_NEW) || (!exists && how == OPEN_EXISTING)) return 0;
     if (exists && how == CREATE_ALWAYS) unlink(path);
-    return pCreate(path, flags, dwHashTableSize, &h) ? keep(h, phMPQ) : 0;
+    return fix0(pCreate(path, flags, dwHashTableSize, &h) ? keep(h, phMPQ) : 0);
 }
 
 int32_t SFileAddFile(int32_t hMPQ, const char *szFileName, const char *szArchivedName, int32_t dwFlags) {
