@@ -9,6 +9,7 @@ Public Class ProjectMain
     Private Sub ProjectMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         MainSub()
+        ThreadTheCount()
         ProgressName = LangClass1.GetLangValue("Progress")
         Localize()
         LoadWindowState()
@@ -137,6 +138,7 @@ Public Class ProjectMain
     ''' </summary>
     Public Sub LoadWindowState()
         If Len(GetValue("StateSave", False)) > 0 Then
+            Me.StartPosition = FormStartPosition.Manual ' Mono would otherwise center the form after Load.
             Me.WindowState = CInt(GetValue("State", False))
             Me.Left = CInt(GetValue("Wleft", False))
             Me.Top = CInt(GetValue("Wtop", False))
@@ -410,7 +412,7 @@ Public Class ProjectMain
             CurrentAd = CurrentAd + 1
         End If
         AdPath = GlobalPath & "\Data\Ads\" & AdData(CurrentAd, 1)
-        AdBox.Image = Image.FromFile(AdPath)
+        AdBox.Image = Image.FromFile(AdPath.Replace("\", Path.DirectorySeparatorChar))
 
     End Sub
     Private Sub LoadAds()
