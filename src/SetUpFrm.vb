@@ -45,7 +45,6 @@ Public Class SetUpFrm
 
     Private Sub SaveBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBT.Click
         Try
-            Me.Enabled = False
             If Len(MpqLbl.Text) = 0 Then
                 ThrowError(GetLangValue("MPQFolder"), False, NullEX)
                 Exit Sub
@@ -57,6 +56,7 @@ Public Class SetUpFrm
                 ThrowError(GetLangValue("WroungLang"), False, NullEX)
                 Exit Sub
             End If
+            Me.Enabled = False
             ExtractSetupFiles(MpqLbl.Text)
             If Not CheckAllFile() Then
                 ThrowError("Error Extracting Data", True, NullEX)
