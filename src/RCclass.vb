@@ -52,10 +52,10 @@ Module RCclass
         MainPath = DataPath & "\patch.MPQ"
         MainPath2 = DataPath & "\common.MPQ"
         tmpPath = GlobalPath & "\Data\Work\"
-        ' Used only as the total for progress estimation.
-        bb = UBound(Line)
+        ' The number of matched lines: the loop's end and the total for progress estimation.
+        bb = TotalCount
         TotalCount = 0
-        For Length = 0 To UBound(Line) - 1
+        For Length = 0 To bb - 1
             StartTimeCount()
             Line2 = Split(Line(Length), "&&")
             ' The P or C tag that GetListFile appended picks the archive: patch.MPQ or common.MPQ.
