@@ -12,7 +12,8 @@ Module MPQCClass1
         Dim tName As String
         tName = GlobalFunctions.GlobalPath & "\data\batch\Items-Path1.txt"
         ' LoadItemInfo also runs LoadModelData, so MyItems is filled before the loops below read
-        ' it.
+        ' it; it starts empty so a rebuild does not list every item twice.
+        MyItems = New ItemCol
         LoadItemInfo()
 
 

@@ -5,7 +5,9 @@
  * code; the other calls return nonzero on success. Old StormLib flag values are mapped to
  * today's, and Linux error codes back to the Windows codes of src/StormConst.vb.
  * libstorm is loaded with dlopen(RTLD_DEEPBIND) because it exports (and calls itself) some of
- * the same names as this library. */
+ * the same names as this library. libstorm 9.22 calls close(0) after a failed open of a local file,
+ * which takes stdin from Mono (it aborts on its next file open), so no missing local file is
+ * passed to it: archives are checked first, and a new archive starts as an empty file. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <dirent.h>
@@ -102,7 +104,7 @@ int32_t SFileOpenArchive(const char *szMpqName, int32_t dwPriority, int32_t dwFl
                 | (dwFlags & OLD_OPEN_NO_ATTRIBUTES ? MPQ_OPEN_NO_ATTRIBUTES : 0);
     *phMPQ = 0;
     if (!load()) return 0;
-    local(szMpqName, path);
+    if (access(local(szMpqName, path), F_OK) != 0) return 0;
     if (!pOpen(path, dwPriority, flags, &h) && !pOpen(path, dwPriority, flags | MPQ_OPEN_READ_ONLY, &h)) return 0;
     return keep(h, phMPQ);
 }
@@ -120,7 +122,7 @@ int32_t SFileExtractFile(int32_t hMpq, const char *szToExtract, const char *szEx
 }
 
 int32_t SFileCreateArchiveEx(const char *szMpqName, int32_t dwCreationDisposition, int32_t dwHashTableSize, int32_t *phMPQ) {
-    char path[PATH_MAX]; HANDLE h;
+    char path[PATH_MAX]; HANDLE h; FILE *f;
     int how = dwCreationDisposition & 0xFFFF, exists;
     DWORD flags = MPQ_CREATE_LISTFILE
                 | (dwCreationDisposition & OLD_CREATE_ARCHIVE_V2 ? MPQ_CREATE_ARCHIVE_V2 : 0)
@@ -132,6 +134,8 @@ int32_t SFileCreateArchiveEx(const char *szMpqName, int32_t dwCreationDispositio
         return pOpen(path, 0, 0, &h) ? keep(h, phMPQ) : 0;
     if ((exists && how == CREATE_NEW) || (!exists && how == OPEN_EXISTING)) return 0;
     if (exists && how == CREATE_ALWAYS) unlink(path);
+    if (!(f = fopen(path, "wb"))) return 0;
+    fclose(f);
     return pCreate(path, flags, dwHashTableSize, &h) ? keep(h, phMPQ) : 0;
 }
 
