@@ -58,15 +58,23 @@ Public Class ACfrm
         If ACM2 Is Nothing Then Exit Sub
         Me.Enabled = False
         Dim i As Integer = AnimList.SelectedIndex
-        With ACM2.M2File.Animation(i)
-            .AnimationID.Value = CType(Split(AnimIdCombo.Text, " -- ")(1), UInt32)
-            .StartTimestamp.Value = CType(StartTxt.Text, UInt32)
-            .EndTimestamp.Value = CType(EndTxt.Text, UInt32)
-            .Movingspeed.Value = CType(MoveSpeedTxt.Text, Single)
-            .PlaybackSpeed.Value = CType(PlaySpeedTxt.Text, UInt32)
-            .NonLooping.Value = CType(Split(LoopCombo.Text, " -- ")(1), UInt32)
-        End With
-        ACM2.SaveM2Data(True, False, False)
+        ' A box that is not a number, or a choice without " -- ", ends in the error message and
+        ' leaves the form usable.
+        Try
+            With ACM2.M2File.Animation(i)
+                .AnimationID.Value = CType(Split(AnimIdCombo.Text, " -- ")(1), UInt32)
+                .StartTimestamp.Value = CType(StartTxt.Text, UInt32)
+                .EndTimestamp.Value = CType(EndTxt.Text, UInt32)
+                .Movingspeed.Value = CType(MoveSpeedTxt.Text, Single)
+                .PlaybackSpeed.Value = CType(PlaySpeedTxt.Text, UInt32)
+                .NonLooping.Value = CType(Split(LoopCombo.Text, " -- ")(1), UInt32)
+            End With
+            ACM2.SaveM2Data(True, False, False)
+        Catch ex As Exception
+            Me.Enabled = True
+            ThrowError(LangClass1.GetLangValue("Unknown1"), False, ex)
+            Exit Sub
+        End Try
         AnimList.Items(i) = AnimName(i)
         Me.Enabled = True
         YourDone()
