@@ -137,7 +137,7 @@ Public Class SBfrm
 
             Dim NumberExp As Integer
             'Alpha 1
-            NumberExp = Integer.Parse(LightData(LightDataINdex, 6))
+            NumberExp = Integer.Parse(LightData(LightDataINdex, 6)) - GlobalAdd
             ' LightPar keeps the alphas as fractions, shown here as percent. For example 0.5
             ' becomes 50, which fits the 0 to 100 range of the bars.
             Alpha1 = CType(LightPar(NumberExp, 2).ToString * 100, Single)
@@ -477,9 +477,9 @@ Public Class SBfrm
         Dim LightDataINdex As Integer
         Dim ParDataIDEX As Integer
         LightDataINdex = Integer.Parse(MainTree.SelectedNode.Tag)
-        ParDataIDEX = Integer.Parse(LightData(LightDataINdex, 6))
-        ' Writes the percentages back as fractions, so a bar at 75 stores 0.75 for the zone's ID
-        ' row in LightPar.
+        ParDataIDEX = Integer.Parse(LightData(LightDataINdex, 6)) - GlobalAdd
+        ' Writes the percentages back as fractions, so a bar at 75 stores 0.75 in the zone's
+        ' LightParams row in LightPar.
         LightPar(ParDataIDEX, 2) = Alpha1Bar.Value / 100
         LightPar(ParDataIDEX, 3) = Alpha2Bar.Value / 100
         LightPar(ParDataIDEX, 4) = Alpha3Bar.Value / 100
