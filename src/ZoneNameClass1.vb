@@ -4,7 +4,7 @@ Module ZoneNameClass1
     Public AreaTableHeader As DBCVars.DBCHeader
 
 
-    Public Todo As ZoneName()
+    Public Todo As ZoneName() = {}
 
 
     ''' <summary>
