@@ -4,33 +4,6 @@
 ''' </summary>
 Public Class DBCToolsTests
     ''' <summary>
-    ''' Writes a WDBC file: Integer and Single values as they are, each String as its offset in the
-    ''' string block (which starts with a NUL, so "" is offset 0).
-    ''' </summary>
-    Shared Function MakeDBC(ByVal FileName As String, ByVal ParamArray Records As Object()()) As Byte()
-        Dim Body As New List(Of Byte), Block As New List(Of Byte) From {0}
-        For Each Record In Records
-            For Each v In Record
-                If TypeOf v Is String Then
-                    Body.AddRange(BitConverter.GetBytes(If(v = "", 0, Block.Count)))
-                    If v <> "" Then Block.AddRange(Text.Encoding.ASCII.GetBytes(v & vbNullChar))
-                ElseIf TypeOf v Is Single Then
-                    Body.AddRange(BitConverter.GetBytes(CSng(v)))
-                Else
-                    Body.AddRange(BitConverter.GetBytes(CInt(v)))
-                End If
-            Next
-        Next
-        Dim Header As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("WDBC"))
-        For Each n In {Records.Length, Records(0).Length, Records(0).Length * 4, Block.Count}
-            Header.AddRange(BitConverter.GetBytes(n))
-        Next
-        Dim Bytes() As Byte = Header.Concat(Body).Concat(Block).ToArray
-        File.WriteAllBytes(FileName, Bytes)
-        Return Bytes
-    End Function
-
-    ''' <summary>
     ''' Puts the tables in a game Data folder's enUS\patch-enUS.mpq and runs Setup's extraction.
     ''' </summary>
     Shared Sub SetUp(ByVal ParamArray Tables() As String)

@@ -3,30 +3,6 @@
 ''' lists and small tables written here; plus the DBC readers and writer they rest on.
 ''' </summary>
 Public Class FindersTests
-    ''' <summary>
-    ''' Writes a WDBC file: Integers and Singles as they are, each String as its offset in the
-    ''' string block (which starts with a NUL, so "" is offset 0).
-    ''' </summary>
-    Shared Sub MakeDBC(ByVal FileName As String, ByVal ParamArray Records As Object()())
-        Dim Body As New List(Of Byte), Block As New List(Of Byte) From {0}
-        For Each Record In Records
-            For Each v In Record
-                If TypeOf v Is String Then
-                    Body.AddRange(BitConverter.GetBytes(If(v = "", 0, Block.Count)))
-                    If v <> "" Then Block.AddRange(Text.Encoding.ASCII.GetBytes(v & vbNullChar))
-                Else
-                    Body.AddRange(If(TypeOf v Is Single, BitConverter.GetBytes(CSng(v)), BitConverter.GetBytes(CInt(v))))
-                End If
-            Next
-        Next
-        Dim Header As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("WDBC"))
-        For Each n In {Records.Length, Records(0).Length, Records(0).Length * 4, Block.Count}
-            Header.AddRange(BitConverter.GetBytes(n))
-        Next
-        Directory.CreateDirectory(Path.GetDirectoryName(FileName))
-        File.WriteAllBytes(FileName, Header.Concat(Body).Concat(Block).ToArray)
-    End Sub
-
     ''' <summary>A record of Count fields: the values given, then zeros.</summary>
     Shared Function Rec(ByVal Count As Integer, ByVal ParamArray Values() As Object) As Object()
         Return Values.Concat(Enumerable.Repeat(Of Object)(0, Count - Values.Length)).ToArray

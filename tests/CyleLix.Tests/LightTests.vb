@@ -1,21 +1,5 @@
 Public Class LightTests
     ''' <summary>
-    ''' Writes a DBC table: the WDBC header (records, fields, record size, string block size), the
-    ''' records of 4-byte fields (Nothing as 0), then a string block holding only its leading NUL.
-    ''' </summary>
-    Private Sub MakeDBC(ByVal FileName As String, ByVal ParamArray Records()() As Object)
-        Dim w As New BinaryWriter(File.Create(FileName))
-        w.Write("WDBC".ToCharArray) : w.Write(Records.Length) : w.Write(Records(0).Length) : w.Write(Records(0).Length * 4) : w.Write(1)
-        For Each Record As Object() In Records
-            For Each v As Object In Record
-                If TypeOf v Is Single Then w.Write(CSng(v)) Else w.Write(CUInt(v))
-            Next
-        Next
-        w.Write(CByte(0))
-        w.Close()
-    End Sub
-
-    ''' <summary>
     ''' Writes and loads the three light tables in Folder: one light, one params row, and a band per
     ''' list of time, colour, time, colour... (times from field 2, colours from field 19, as the
     ''' program lays them).

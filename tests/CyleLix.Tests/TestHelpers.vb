@@ -57,6 +57,35 @@ Module TestHelpers
     End Sub
 
     ''' <summary>
+    ''' Writes a WDBC table and returns its bytes: Singles as they are, other numbers as 4 bytes
+    ''' (Nothing as 0), each String as its offset in the string block, which starts with a NUL, so
+    ''' "" is offset 0.
+    ''' </summary>
+    Public Function MakeDBC(ByVal FileName As String, ByVal ParamArray Records As Object()()) As Byte()
+        Dim Body As New List(Of Byte), Block As New List(Of Byte) From {0}
+        For Each Record In Records
+            For Each v In Record
+                If TypeOf v Is String Then
+                    Body.AddRange(BitConverter.GetBytes(If(v = "", 0, Block.Count)))
+                    If v <> "" Then Block.AddRange(Text.Encoding.ASCII.GetBytes(v & vbNullChar))
+                ElseIf TypeOf v Is Single Then
+                    Body.AddRange(BitConverter.GetBytes(CSng(v)))
+                Else
+                    Body.AddRange(BitConverter.GetBytes(CLng(v)).Take(4))
+                End If
+            Next
+        Next
+        Dim Header As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("WDBC"))
+        For Each n In {Records.Length, Records(0).Length, Records(0).Length * 4, Block.Count}
+            Header.AddRange(BitConverter.GetBytes(n))
+        Next
+        Dim Bytes() As Byte = Header.Concat(Body).Concat(Block).ToArray
+        Directory.CreateDirectory(Path.GetDirectoryName(FileName))
+        File.WriteAllBytes(FileName, Bytes)
+        Return Bytes
+    End Function
+
+    ''' <summary>
     ''' Writes a small model: one bone, vertex, view (indices 0, 1, 2 and one triangle), bounding
     ''' vertex, attachment, particle, and one animation per id given (5 when none is).
     ''' </summary>
