@@ -118,9 +118,12 @@ Public Class FindersTests
         Dim Table As String = Path.Combine(Root, "Data", "DBC", "AreaTable.dbc")
         Dim Zone = Function(Id As Integer, Name As String, Parent As Integer) Rec(35, Rec(11, Id).Concat({Name, Parent}).ToArray)
         MakeDBC(Table, Zone(12, "Elwynn Forest", 5), Zone(87, "Goldshire", 6))
-        ZoneNameClass1.Todo = Nothing
+        ZoneNameClass1.Todo = {}
         Dim f As New ZoneNameFrm
         f.Show()
+        ' A save before any change packs the table as it is.
+        ZoneNameClass1.SaveStack(Path.Combine(Root, "same.mpq"))
+        Assert.Equal(File.ReadAllBytes(Table), File.ReadAllBytes(FromMpq(Path.Combine(Root, "same.mpq"), "dbfilesclient\areatable.dbc")))
         For Each NewName In {"Gold Town", "Goldbrook"}
             f.SearchTxT.Text = "GOLD"
             f.SearchBT.PerformClick()
