@@ -494,13 +494,16 @@ Public Class SBfrm
 
     ''' <summary>
     ''' Silently deletes every entry whose slot index is not Exclude. The last entry of a group is
-    ''' kept, because DeleteLast is False.
+    ''' kept, because DeleteLast is False. Slots are walked from the last down, so a delete never
+    ''' moves a slot still to be compared.
     ''' </summary>
     Public Sub CheckIfDelete(ByVal Exclude As Integer)
         Dim MyRay() As String
         Dim MyTag As String
         For Count As Integer = 0 To LightIntTree.Nodes.Count - 1
-            For Each newnode As TreeNode In LightIntTree.Nodes(Count).Nodes 'for each node in all of our nodes
+            Dim Pairs As TreeNodeCollection = LightIntTree.Nodes(Count).Nodes
+            For Slot As Integer = Pairs.Count - 1 To 0 Step -1
+                Dim newnode As TreeNode = Pairs(Slot)
                 If Not newnode Is Nothing Then
                     MyTag = newnode.Tag
                     If InStr(MyTag, "#") Then

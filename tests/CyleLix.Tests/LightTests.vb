@@ -66,4 +66,21 @@ Public Class LightTests
         Assert.Equal(1440, BitConverter.ToInt32(Bands, 20 + 8))
         Assert.Equal(&HFF00FF00UI, BitConverter.ToUInt32(Bands, 20 + 76))
     End Sub
+
+    <Fact>
+    Sub DelAllButIndexKeepsThePairThatStoodAtTheIndexInEachBand()
+        Dim Folder As String = NewGlobalPath()
+        ' PopulateLightInt(0) lists rows 1 to 18: a 4-pair, a 3-pair and a 1-pair band, then empty ones.
+        Dim Bands = {New UInteger() {180, 1, 600, 2, 720, 3, 1080, 4}, New UInteger() {750, 5, 280, 6, 480, 7}, New UInteger() {900, 8}}
+        MakeLightTables(Folder, Bands.Concat(Enumerable.Repeat(New UInteger() {}, 15)).ToArray)
+        Dim f As New SBfrm
+        f.IDText.Text = "0"
+        PopulateLightInt(0, f.LightIntTree)
+        f.CheckIfDelete(2)
+
+        ' Row: pair count, first time, first colour.
+        Assert.Equal({"1", "720", "3"}, {LightInt(1, 2), LightInt(1, 3), LightInt(1, 20)})
+        Assert.Equal({"1", "480", "7"}, {LightInt(2, 2), LightInt(2, 3), LightInt(2, 20)})
+        Assert.Equal({"1", "900", "8"}, {LightInt(3, 2), LightInt(3, 3), LightInt(3, 20)})
+    End Sub
 End Class
