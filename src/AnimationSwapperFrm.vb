@@ -18,7 +18,7 @@ Public Class AnimationSwapperFrm
         End If
     End Sub
     Private Sub SwapBt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SwapBt.Click
-        If IsFileLoaded = False Then Exit Sub
+        If IsFileLoaded = False Or FromList.SelectedIndex = -1 Or ToList.SelectedIndex = -1 Then Exit Sub
         ' List items are expected as "name -- number"; the number after the separator is the
         ' animation id passed to the swap.
         Dim FromInfo() As String = Split(FromList.Text, " -- ")
@@ -33,6 +33,7 @@ Public Class AnimationSwapperFrm
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Every BlockC entry gets the same value, and the file is saved straight away.
+        If Not IsNumeric(TextBox2.Text) Then Exit Sub
         For n = 0 To UBound(AnimationSwapperClass1.SwapM2.M2File.BlockC)
             AnimationSwapperClass1.SwapM2.M2File.BlockC(n).Value = CType(TextBox2.Text, Integer)
         Next

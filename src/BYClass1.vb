@@ -16,24 +16,27 @@ Module BYClass1
 
         Dim FStream As New System.IO.FileStream(FromFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
         Dim BinaryReader As New System.IO.BinaryReader(FStream)
-        ' Each bone record is taken as 112 bytes, so 10 bones read 1120 bytes.
-        Dim BoneSize As Integer = BoneYardFromM2.M2File.Header.nBones.Value * 112
-        FStream.Position = BoneYardFromM2.M2File.Header.ofsBones.Value
-        BoneData = BinaryReader.ReadBytes(BoneSize)
-        Dim Count As Integer = 0
+        Try
+            ' Each bone record is taken as 112 bytes, so 10 bones read 1120 bytes.
+            Dim BoneSize As Integer = BoneYardFromM2.M2File.Header.nBones.Value * 112
+            FStream.Position = BoneYardFromM2.M2File.Header.ofsBones.Value
+            BoneData = BinaryReader.ReadBytes(BoneSize)
+            Dim Count As Integer = 0
 
-        For Each Dox As M2BoneSturct In BoneYardFromM2.M2File.Bones
-            ' BoneFix(i) follows FromFile's bone order and later fills ToFile's Bones(i).
-            ReDim Preserve BoneFix(Count)
+            For Each Dox As M2BoneSturct In BoneYardFromM2.M2File.Bones
+                ' BoneFix(i) follows FromFile's bone order and later fills ToFile's Bones(i).
+                ReDim Preserve BoneFix(Count)
 
-            ' Translation and scaling values are 3 four-byte items each, and rotation values are
-            ' 4.
-            BoneFix(Count).Translation = FillOffSetFix(3, FStream, Dox.AnimationBlock1)
-            BoneFix(Count).Rotation = FillOffSetFix(4, FStream, Dox.AnimationBlock2)
-            BoneFix(Count).Scaling = FillOffSetFix(3, FStream, Dox.AnimationBlock3)
-            Count += 1
-        Next
-        FStream.Close()
+                ' Translation and scaling values are 3 four-byte items each, and rotation values are
+                ' 4.
+                BoneFix(Count).Translation = FillOffSetFix(3, FStream, Dox.AnimationBlock1)
+                BoneFix(Count).Rotation = FillOffSetFix(4, FStream, Dox.AnimationBlock2)
+                BoneFix(Count).Scaling = FillOffSetFix(3, FStream, Dox.AnimationBlock3)
+                Count += 1
+            Next
+        Finally
+            FStream.Close()
+        End Try
 
         ' Start the swap
         FStream = New System.IO.FileStream(ToFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
@@ -43,10 +46,11 @@ Module BYClass1
         ' First move after header end
         Dim PlacePointer As UInteger = FStream.Length
 
-        ' Set to end of header
-        FStream.Position = 56
-        ' Stores the old file length at position 56 as a 4-byte offset, then writes the bone table
-        ' at that offset.
+        ' Set to the header's bone count
+        FStream.Position = 52
+        ' Stores FromFile's bone count at position 52 and the old file length at 56 as a 4-byte
+        ' offset, then writes the bone table at that offset.
+        BinaryWriter.Write(BoneYardFromM2.M2File.Header.nBones.Value)
         BinaryWriter.Write(PlacePointer)
         FStream.Position = PlacePointer
         BinaryWriter.Write(BoneData)
@@ -61,39 +65,42 @@ Module BYClass1
         BoneYardToM2.PopulateM2Data(True, False, False)
 
         FStream = New System.IO.FileStream(ToFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
-        BinaryReader = New System.IO.BinaryReader(FStream)
-        BinaryWriter = New System.IO.BinaryWriter(FStream)
+        Try
+            BinaryReader = New System.IO.BinaryReader(FStream)
+            BinaryWriter = New System.IO.BinaryWriter(FStream)
 
-        Dim Ending As Object = UBound(BoneFix)
-        Dim IntPer As Integer
-        Dim i As Object
-        IntPer = FStream.Length
-        FStream.Position = IntPer
-        For i = 0 To Ending
-            ' Convert our data over
-            BoneYardToM2.M2File.Bones(i).AnimationBlock1.oInt.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Translation.Int.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock1.oTimestamp.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Translation.TimeStamp.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock1.oValue.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Translation.Value.ByteData)
+            Dim Ending As Object = UBound(BoneFix)
+            Dim IntPer As Integer
+            Dim i As Object
+            IntPer = FStream.Length
+            FStream.Position = IntPer
+            For i = 0 To Ending
+                ' Convert our data over
+                BoneYardToM2.M2File.Bones(i).AnimationBlock1.oInt.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Translation.Int.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock1.oTimestamp.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Translation.TimeStamp.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock1.oValue.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Translation.Value.ByteData)
 
-            BoneYardToM2.M2File.Bones(i).AnimationBlock2.oInt.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Rotation.Int.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock2.oTimestamp.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Rotation.TimeStamp.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock2.oValue.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Rotation.Value.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock2.oInt.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Rotation.Int.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock2.oTimestamp.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Rotation.TimeStamp.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock2.oValue.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Rotation.Value.ByteData)
 
-            BoneYardToM2.M2File.Bones(i).AnimationBlock3.oInt.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Scaling.Int.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock3.oTimestamp.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Scaling.TimeStamp.ByteData)
-            BoneYardToM2.M2File.Bones(i).AnimationBlock3.oValue.Value = FStream.Position
-            BinaryWriter.Write(BoneFix(i).Scaling.Value.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock3.oInt.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Scaling.Int.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock3.oTimestamp.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Scaling.TimeStamp.ByteData)
+                BoneYardToM2.M2File.Bones(i).AnimationBlock3.oValue.Value = FStream.Position
+                BinaryWriter.Write(BoneFix(i).Scaling.Value.ByteData)
 
-        Next
-        FStream.Close()
+            Next
+        Finally
+            FStream.Close()
+        End Try
         ' Runs after Close, so the appended bytes are already in the file when the new offsets are
         ' saved.
         BoneYardToM2.SaveM2Data(True, False, False)

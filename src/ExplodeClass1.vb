@@ -114,8 +114,8 @@ Module ExplodeClass1
     End Sub
 
     ''' <summary>
-    ''' ViewNumber must lie within Views, and that view needs at least three Indices, since elements
-    ''' 0 to 2 are addressed.
+    ''' ViewNumber must lie within Views. Each three Indices in turn take X, Y and Z; a last group
+    ''' of fewer than three is left as it is.
     ''' </summary>
     Sub DoMath2(ByVal M2File As String, ByVal ViewNumber As Integer, ByVal Multiple As Boolean, ByVal SizeX As Decimal, ByVal SizeY As Decimal, ByVal SizeZ As Decimal)
         Dim M2 As New M2Class
@@ -131,21 +131,20 @@ Module ExplodeClass1
 
         MinLim = 0
         MaxLim = UBound(M2.M2File.Views(ViewNumber).Indices)
-        MsgBox(MaxLim)
-        For LoopItr = MinLim To MaxLim
+        For LoopItr = MinLim To MaxLim - 2 Step 3
 
 
             If Multiple Then
 
-                M2.M2File.Views(ViewNumber).Indices(0).Value = M2.M2File.Views(ViewNumber).Indices(0).Value * SizeX
-                M2.M2File.Views(ViewNumber).Indices(1).Value = M2.M2File.Views(ViewNumber).Indices(1).Value * SizeY
-                M2.M2File.Views(ViewNumber).Indices(2).Value = M2.M2File.Views(ViewNumber).Indices(2).Value * SizeZ
+                M2.M2File.Views(ViewNumber).Indices(LoopItr).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr).Value * SizeX
+                M2.M2File.Views(ViewNumber).Indices(LoopItr + 1).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr + 1).Value * SizeY
+                M2.M2File.Views(ViewNumber).Indices(LoopItr + 2).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr + 2).Value * SizeZ
 
             Else
 
-                M2.M2File.Views(ViewNumber).Indices(0).Value = M2.M2File.Views(ViewNumber).Indices(0).Value + SizeX
-                M2.M2File.Views(ViewNumber).Indices(1).Value = M2.M2File.Views(ViewNumber).Indices(1).Value + SizeY
-                M2.M2File.Views(ViewNumber).Indices(2).Value = M2.M2File.Views(ViewNumber).Indices(2).Value + SizeZ
+                M2.M2File.Views(ViewNumber).Indices(LoopItr).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr).Value + SizeX
+                M2.M2File.Views(ViewNumber).Indices(LoopItr + 1).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr + 1).Value + SizeY
+                M2.M2File.Views(ViewNumber).Indices(LoopItr + 2).Value = M2.M2File.Views(ViewNumber).Indices(LoopItr + 2).Value + SizeZ
 
             End If
 

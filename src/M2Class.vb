@@ -38,22 +38,25 @@ Public Class M2Class
             bStream = New IO.FileStream(FileLocation, IO.FileMode.Open, IO.FileAccess.ReadWrite)
             bReader = New IO.BinaryReader(bStream)
             bWriter = New IO.BinaryWriter(bStream)
-            ' BCFile must be set before GetBones, which picks the bone entry size from it.
-            BCFile = True
-            ' The header must be read first; every later Get takes its count and offset from it.
-            GetHeader()
-            GetBones(LoadAnimations, LoadAnimationData)
-            GetAnimation()
-            GetParticles()
-            GetBlockC()
-            GetBlockD()
-            GetBlockF()
-            GetAttachments()
-            GetAttachmentLookup()
-            ' In a single-line If every statement after Then belongs to it, so GetBounding also
-            ' runs only when LoadVertices is set.
-            If LoadVertices Then GetVertices() : GetBounding() : GetViews()
-            bStream.Close()
+            Try
+                ' BCFile must be set before GetBones, which picks the bone entry size from it.
+                BCFile = True
+                ' The header must be read first; every later Get takes its count and offset from it.
+                GetHeader()
+                GetBones(LoadAnimations, LoadAnimationData)
+                GetAnimation()
+                GetParticles()
+                GetBlockC()
+                GetBlockD()
+                GetBlockF()
+                GetAttachments()
+                GetAttachmentLookup()
+                ' In a single-line If every statement after Then belongs to it, so GetBounding also
+                ' runs only when LoadVertices is set.
+                If LoadVertices Then GetVertices() : GetBounding() : GetViews()
+            Finally
+                bStream.Close()
+            End Try
         Else
             'Error, file not found.
         End If
@@ -72,17 +75,20 @@ Public Class M2Class
             bStream = New IO.FileStream(FileLocation, IO.FileMode.Open, IO.FileAccess.ReadWrite)
             bReader = New IO.BinaryReader(bStream)
             bWriter = New IO.BinaryWriter(bStream)
-            BCFile = True
-            SetAnimation()
-            SetParticles()
-            SetBlockC()
-            SetBlockD()
-            SetAttachments()
-            SetAttachmentLookup()
-            SetBones(SaveAnimations, SaveAnimationData)
-            ' As when loading, SetBounding runs only when SaveVertices is set.
-            If SaveVertices Then SetVertices() : SetBounding() : SetViews()
-            bStream.Close()
+            Try
+                BCFile = True
+                SetAnimation()
+                SetParticles()
+                SetBlockC()
+                SetBlockD()
+                SetAttachments()
+                SetAttachmentLookup()
+                SetBones(SaveAnimations, SaveAnimationData)
+                ' As when loading, SetBounding runs only when SaveVertices is set.
+                If SaveVertices Then SetVertices() : SetBounding() : SetViews()
+            Finally
+                bStream.Close()
+            End Try
         Else
             'Error File doesn't exist
         End If
@@ -1254,7 +1260,7 @@ Public Class M2Class
             ReDim M2File.Animation(i).BoundingBox(5)
             For j As Integer = 0 To 5
                 M2File.Animation(i).BoundingBox(j).Offset = bStream.Position
-                M2File.Animation(i).BoundingBox(j).Value = bReader.ReadUInt32
+                M2File.Animation(i).BoundingBox(j).Value = bReader.ReadSingle
             Next
 
             bStream.Position = ELoc + 60
@@ -1322,8 +1328,8 @@ Public Class M2Class
             bWriter.Write(tUint)
             bStream.Position = (ELoc + 36)
             For j = 0 To 5
-                tUint = M2File.Animation(i).BoundingBox(j).Value 'Some how get 225 or -1.0E+30
-                bWriter.Write(tUint)
+                tSingle = M2File.Animation(i).BoundingBox(j).Value
+                bWriter.Write(tSingle)
 
             Next
 

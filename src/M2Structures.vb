@@ -76,7 +76,7 @@ Public Structure M2AnimationStruct
     Public Unknown As UIntValue
     Public Zero As UIntValue
     Public PlaybackSpeed As UIntValue
-    Public BoundingBox() As UIntValue
+    Public BoundingBox() As SingleValue
     Public Radius As SingleValue
     Public IndexNext As Int16Stuct
     Public Unknown2 As UInt16Stuct

@@ -10,6 +10,7 @@ Module MEBounding
     Dim MainList(10000) As String
 
     Public Function LoadInfo2(ByVal tFile As String, ByVal AfterName As String) As Boolean
+        Dim InputFile As FileStream = Nothing
         Try
             LoadInfo2 = True
 
@@ -26,7 +27,7 @@ Module MEBounding
             ' The earlier export is deleted before anything else, so it is gone even when the
             ' checks below return False.
             File.Delete(Path.GetDirectoryName(tFile) & "\" & Path.GetFileNameWithoutExtension(tFile) & "-" & AfterName & ".obj")
-            Dim InputFile As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+            InputFile = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
             Dim FileIn As New BinaryReader(InputFile)
             Dim FileBack As New BinaryWriter(InputFile)
 
@@ -119,19 +120,22 @@ Module MEBounding
             InputFile.Close()
         Catch ex As Exception
             LoadInfo2 = False
+            If Not InputFile Is Nothing Then InputFile.Close()
             ThrowError(LangClass1.GetLangValue("Unknown1"), False, ex)
         End Try
     End Function
 
     Public Function SetInfo2(ByVal tFile As String, ByVal tObjFile As String, ByVal GenNormals As Boolean) As Boolean
+        Dim InputFile As FileStream = Nothing
+        Dim OBJFile As StreamReader = Nothing
         Try
             SetInfo2 = True
 
 
-            Dim InputFile As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+            InputFile = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
             Dim FileIn As New BinaryReader(InputFile)
             Dim FileBack As New BinaryWriter(InputFile)
-            Dim OBJFile As New StreamReader(tObjFile)
+            OBJFile = New StreamReader(tObjFile)
             Dim temp As String
 
             InputFile.Position = 236
@@ -165,20 +169,20 @@ Module MEBounding
                             Dim CVert As String
                             ' The two-space form is removed first so "v  1 2 3" still leaves "1 2
                             ' 3".
-                            CVert = temp.Replace(Strings.LCase("v  "), "")
+                            CVert = Strings.LCase(temp).Replace(Strings.LCase("v  "), "")
                             CVert = CVert.Replace(Strings.LCase("v "), "")
                             Sock(UBound(Sock)) = CVert
                             ReDim Preserve Sock(UBound(Sock) + 1)
                         Case "f "
                             Dim CVert As String
-                            CVert = temp.Replace(Strings.LCase("f  "), "")
+                            CVert = Strings.LCase(temp).Replace(Strings.LCase("f  "), "")
                             CVert = CVert.Replace(Strings.LCase("f "), "")
 
                             Fock(UBound(Fock)) = CVert
                             ReDim Preserve Fock(UBound(Fock) + 1)
                         Case "vn"
                             Dim CVert As String
-                            CVert = temp.Replace(Strings.LCase("vn  "), "")
+                            CVert = Strings.LCase(temp).Replace(Strings.LCase("vn  "), "")
                             CVert = CVert.Replace(Strings.LCase("vn "), "")
 
                             Tock(UBound(Tock)) = CVert
@@ -191,10 +195,10 @@ Module MEBounding
 
             Dim npoly, nvow, nvertices, svows, nvn, ngroups As Integer
 
-            ' If the OBJ has more faces, vertices or normals than the header allows, new sections
-            ' are written at the end of the file. Otherwise the existing sections are overwritten
-            ' in place.
-            If NumOfIndy / 3 < UBound(Fock) Or NumOfVerts < UBound(Sock) Or NumOfNorms < UBound(Tock) Then
+            ' If the OBJ has more faces, vertices or normals than the header allows (generated
+            ' normals are one per face), new sections are written at the end of the file. Otherwise
+            ' the existing sections are overwritten in place.
+            If NumOfIndy / 3 < UBound(Fock) Or NumOfVerts < UBound(Sock) Or NumOfNorms < UBound(Tock) Or (GenNormals And NumOfNorms < UBound(Fock)) Then
                 Dim LenOf As Double = InputFile.Length
                 npoly = UBound(Fock) * 3
                 nvow = LenOf
@@ -340,6 +344,8 @@ Module MEBounding
             InputFile.Close()
         Catch ex As Exception
             SetInfo2 = False
+            If Not InputFile Is Nothing Then InputFile.Close()
+            If Not OBJFile Is Nothing Then OBJFile.Close()
             ThrowError(LangClass1.GetLangValue("Unknown1"), False, ex)
         End Try
     End Function

@@ -13,7 +13,7 @@ Public Class MEfrm
             OpenFD.InitialDirectory = IO.Path.GetDirectoryName(FileText.Text)
         End If
         OpenFD.Filter = "Model " & LangClass1.GetLangValue("Files") & _
-            " (*.m2)|*.m2|All " & LangClass1.GetLangValue("Files") & " (*.m2)|*.m2"
+            " (*.m2)|*.m2|All " & LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         ' FilterIndex is 1-based, so 2 selects the second filter pair, the "All" entry.
         OpenFD.FilterIndex = 2
         ' Puts the process's current directory back after the dialog closes, so relative paths
@@ -117,7 +117,7 @@ Public Class MEfrm
             OpenFD.InitialDirectory = IO.Path.GetDirectoryName(FileText2.Text)
         End If
         OpenFD.Filter = "Model " & LangClass1.GetLangValue("Files") & _
-            " (*.m2)|*.m2|All " & LangClass1.GetLangValue("Files") & " (*.m2)|*.m2"
+            " (*.m2)|*.m2|All " & LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         OpenFD.FilterIndex = 2
         OpenFD.RestoreDirectory = True
 
@@ -137,7 +137,7 @@ Public Class MEfrm
         If Len(ObjFile.Text) > 0 Then
             OpenFD.InitialDirectory = IO.Path.GetDirectoryName(ObjFile.Text)
         End If
-        OpenFD.Filter = "OBJ " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ|All " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ"
+        OpenFD.Filter = "OBJ " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ|All " & LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         OpenFD.FilterIndex = 2
         OpenFD.RestoreDirectory = True
 
@@ -157,7 +157,7 @@ Public Class MEfrm
         If Len(ObjFile2.Text) > 0 Then
             OpenFD.InitialDirectory = IO.Path.GetDirectoryName(ObjFile2.Text)
         End If
-        OpenFD.Filter = "OBJ " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ|All " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ"
+        OpenFD.Filter = "OBJ " & LangClass1.GetLangValue("Files") & " (*.OBJ)|*.OBJ|All " & LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         OpenFD.FilterIndex = 2
         OpenFD.RestoreDirectory = True
 

@@ -257,121 +257,122 @@ Public Class ModelViewer
     Private Function Load3dFile(ByVal tFile As String) As Boolean
         Dim IsOpen As Boolean = False
         Dim StartFlag As Boolean = True
-        Dim fs As System.IO.FileStream = New System.IO.FileStream(tFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
+        Dim fs As System.IO.FileStream = New System.IO.FileStream(tFile, IO.FileMode.Open, IO.FileAccess.Read)
         Dim br As System.IO.BinaryReader = New System.IO.BinaryReader(fs)
-        Dim bw As System.IO.BinaryWriter = New System.IO.BinaryWriter(fs)
 
-        Dim tint As Integer
-        Dim M2_Verison As Byte
+        Try
+            Dim tint As Integer
+            Dim M2_Verison As Byte
 
-        Dim x, y, z As Single
+            Dim x, y, z As Single
 
-        Dim NumOfVertices As Integer
-        Dim OffSetVertices As Integer
+            Dim NumOfVertices As Integer
+            Dim OffSetVertices As Integer
 
-        Dim NumOfIndicies As Integer
-        Dim OffSetIndicies As Integer
-        Dim DataOffSet As Integer
+            Dim NumOfIndicies As Integer
+            Dim OffSetIndicies As Integer
+            Dim DataOffSet As Integer
 
-        Dim Useless As Integer
+            Dim Useless As Integer
 
-        Dim HexToStrings As String()
+            Dim HexToStrings As String()
 
-        Dim Ver1, Ver2, Ver3 As Int16
-        Dim tCounter As Integer
+            Dim Ver1, Ver2, Ver3 As Int16
+            Dim tCounter As Integer
 
-        Dim tCounter2 As Integer
+            Dim tCounter2 As Integer
 
-        If fs.Length = 0 Then StartFlag = False : fs.Close() : GoTo StopThing
+            If fs.Length = 0 Then StartFlag = False : fs.Close() : GoTo StopThing
 
-        fs.Position = 4
-        M2_Verison = br.ReadByte
+            fs.Position = 4
+            M2_Verison = br.ReadByte
 
-        fs.Position = 68
-        NumOfVertices = br.ReadInt32
-
-
-        fs.Position = 72
-        OffSetVertices = br.ReadInt32
-
-        fs.Position = 80
-        OffSetIndicies = br.ReadInt32
-
-        If NumOfVertices = 0 Then StartFlag = False : fs.Close() : GoTo StopThing
-
-        ReDim HexToStrings(0)
-
-        fs.Position = OffSetVertices
+            fs.Position = 68
+            NumOfVertices = br.ReadInt32
 
 
+            fs.Position = 72
+            OffSetVertices = br.ReadInt32
 
-        Dim tEndVer As Integer
+            fs.Position = 80
+            OffSetIndicies = br.ReadInt32
 
-        ' Vertex records are 48 bytes, with the position at +0 and the normal at +20. Three
-        ' vertices at offset 1000 end at 1096 and are read at 1000, 1048 and 1096.
-        tEndVer = OffSetVertices + (48 * (NumOfVertices - 1))
+            If NumOfVertices = 0 Then StartFlag = False : fs.Close() : GoTo StopThing
 
-        ReDim tVertex(NumOfVertices, 3)
-        ReDim tNormals(NumOfVertices, 3)
+            ReDim HexToStrings(0)
 
-        tCounter = 0
-        For tint = OffSetVertices To tEndVer Step 48
-            Application.DoEvents()
-            fs.Position = tint
-            x = br.ReadSingle
-            y = br.ReadSingle
-            z = br.ReadSingle
-            tVertex(tCounter, 1) = x
-            ' Y and Z are swapped for positions only; normals keep file order.
-            tVertex(tCounter, 2) = z
-            tVertex(tCounter, 3) = y
-
-            fs.Position = (tint + 20)
-            x = br.ReadSingle
-            y = br.ReadSingle
-            z = br.ReadSingle
-            tNormals(tCounter, 1) = x
-            tNormals(tCounter, 2) = y
-            tNormals(tCounter, 3) = z
-
-            tCounter += 1
-
-        Next
-        fs.Position = OffSetIndicies
-        Dim sx, sy As Integer
-        ' The index header is six Int32 values: the vertex index list's count and offset, then the
-        ' triangle list's count and offset. The rest are skipped.
-        NumOfIndicies = br.ReadInt32()
-        sy = br.ReadInt32()
-        sx = br.ReadInt32()
-        DataOffSet = br.ReadInt32()
-
-        Useless = br.ReadInt32()
-        Useless = br.ReadInt32()
-        ' Each triangle entry points into the vertex index list, which points to the vertex.
-        Dim tLookup(NumOfIndicies) As Integer
-        fs.Position = sy
-        For tCounter = 0 To NumOfIndicies - 1 : tLookup(tCounter) = br.ReadUInt16() : Next
-        fs.Position = DataOffSet
-        ' Three Int16 indices per triangle, so 36 indices give 12 triangles.
-        ReDim tIndex((sx / 3), 3)
-        tCounter = 0
-
-        For tCounter2 = 1 To sx / 3
-            Application.DoEvents()
-            Ver1 = br.ReadInt16()
-            Ver2 = br.ReadInt16()
-            Ver3 = br.ReadInt16()
-
-            tIndex(tCounter, 1) = tLookup(Ver1)
-            tIndex(tCounter, 2) = tLookup(Ver2)
-            tIndex(tCounter, 3) = tLookup(Ver3)
-            tCounter += 1
+            fs.Position = OffSetVertices
 
 
-        Next
 
-        fs.Close()
+            Dim tEndVer As Integer
+
+            ' Vertex records are 48 bytes, with the position at +0 and the normal at +20. Three
+            ' vertices at offset 1000 end at 1096 and are read at 1000, 1048 and 1096.
+            tEndVer = OffSetVertices + (48 * (NumOfVertices - 1))
+
+            ReDim tVertex(NumOfVertices, 3)
+            ReDim tNormals(NumOfVertices, 3)
+
+            tCounter = 0
+            For tint = OffSetVertices To tEndVer Step 48
+                Application.DoEvents()
+                fs.Position = tint
+                x = br.ReadSingle
+                y = br.ReadSingle
+                z = br.ReadSingle
+                tVertex(tCounter, 1) = x
+                ' Y and Z are swapped for positions only; normals keep file order.
+                tVertex(tCounter, 2) = z
+                tVertex(tCounter, 3) = y
+
+                fs.Position = (tint + 20)
+                x = br.ReadSingle
+                y = br.ReadSingle
+                z = br.ReadSingle
+                tNormals(tCounter, 1) = x
+                tNormals(tCounter, 2) = y
+                tNormals(tCounter, 3) = z
+
+                tCounter += 1
+
+            Next
+            fs.Position = OffSetIndicies
+            Dim sx, sy As Integer
+            ' The index header is six Int32 values: the vertex index list's count and offset, then the
+            ' triangle list's count and offset. The rest are skipped.
+            NumOfIndicies = br.ReadInt32()
+            sy = br.ReadInt32()
+            sx = br.ReadInt32()
+            DataOffSet = br.ReadInt32()
+
+            Useless = br.ReadInt32()
+            Useless = br.ReadInt32()
+            ' Each triangle entry points into the vertex index list, which points to the vertex.
+            Dim tLookup(NumOfIndicies) As Integer
+            fs.Position = sy
+            For tCounter = 0 To NumOfIndicies - 1 : tLookup(tCounter) = br.ReadUInt16() : Next
+            fs.Position = DataOffSet
+            ' Three Int16 indices per triangle, so 36 indices give 12 triangles.
+            ReDim tIndex((sx / 3), 3)
+            tCounter = 0
+
+            For tCounter2 = 1 To sx / 3
+                Application.DoEvents()
+                Ver1 = br.ReadInt16()
+                Ver2 = br.ReadInt16()
+                Ver3 = br.ReadInt16()
+
+                tIndex(tCounter, 1) = tLookup(Ver1)
+                tIndex(tCounter, 2) = tLookup(Ver2)
+                tIndex(tCounter, 3) = tLookup(Ver3)
+                tCounter += 1
+
+
+            Next
+        Finally
+            fs.Close()
+        End Try
 
 StopThing:
 

@@ -8,9 +8,11 @@ Public Class PEFrm
     Private Sub LoadBt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadBt.Click
         If CDClass1.OpenFile(TextBox1, "m2") Then
             PEClass1.LoadMyParticalM2(TextBox1.Text)
-            ' With no emitters there is nothing to edit, so the form is left unfilled.
+            ' With no emitters there is nothing to edit, so the form is left unfilled and closed to
+            ' edits until a model with emitters loads.
             If PEClass1.ParticalM2.M2File.Header.nParticleEmitters.Value = 0 Then
                 ThrowError("This model has no particals", False, NullEX)
+                IsLoaded = False
                 Exit Sub
             End If
             ' Set before the list is filled, so any selection change raised while it fills is

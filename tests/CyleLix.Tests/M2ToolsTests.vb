@@ -35,6 +35,7 @@ Public Class M2ToolsTests
         AnimationSwapperClass1.PopulateSwapList(f.FromList, f.ToList)
         SetLoaded(f, "IsFileLoaded")
         Assert.Equal({"Run -- 5", "Unknown -- 300", "Walk -- 4"}, f.ToList.Items.Cast(Of String))
+        f.SwapBt.PerformClick() ' nothing chosen yet: nothing is swapped
         f.FromList.SelectedItem = "Walk -- 4"
         f.ToList.SelectedItem = "Run -- 5"
         CloseMessages()

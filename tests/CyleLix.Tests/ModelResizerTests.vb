@@ -15,15 +15,17 @@ Public Class ModelResizerTests
     End Sub
 
     <Fact>
-    Sub ViewMathChangesTheFirstViewsIndices()
+    Sub ViewMathStepsEachThreeIndicesOfTheFirstViewOnce()
         Dim FileName As String = Path.GetTempFileName()
-        MakeM2(FileName)
+        Dim m As M2Maker = MakeM2(FileName)
+        m.Put(76, 1, m.Add(7, m.Add(CShort(0), CShort(1), CShort(2), CShort(3), CShort(4), CShort(5), CShort(6)), 3, m.Add(CShort(0), CShort(1), CShort(2)), 0, 0, 0, 0, 0, 0, 0))
+        m.Save(FileName)
         CloseMessages()
         DoMath2(FileName, 0, False, 1D, 2D, 3D)
         Dim Model As New M2Class With {.FileLoc = FileName}
         Model.PopulateM2Data(True, True, True)
-        ' The step on indices 0 to 2 runs once per index of the view (3 here), and MaxLim is shown.
-        Assert.Equal({3, 7, 11}, Model.M2File.Views(0).Indices.Select(Function(x) x.Value))
-        Assert.Equal({"2"}, Messages)
+        ' The seventh index has no group of three and stays.
+        Assert.Equal({1, 3, 5, 4, 6, 8, 6}, Model.M2File.Views(0).Indices.Select(Function(x) CInt(x.Value)))
+        Assert.Empty(Messages)
     End Sub
 End Class

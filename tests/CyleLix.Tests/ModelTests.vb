@@ -18,6 +18,17 @@ Public Class ModelTests
         Return FileName
     End Function
 
+    ''' <summary>
+    ''' The Model Injector as the unlocked version shows it, with the Bounding tab usable.
+    ''' </summary>
+    Private Function UnlockedInjector() As MEfrm
+        GlobalFunctions.IsSecretVersion = True
+        Dim f As New MEfrm
+        f.Show()
+        GlobalFunctions.IsSecretVersion = False
+        Return f
+    End Function
+
     <Fact>
     Sub ModelTabExportsTheModelAndInjectsAnEditedObj()
         Dim FileName As String = MakeModel()
@@ -48,10 +59,7 @@ Public Class ModelTests
         Dim FileName As String = MakeModel()
         Dim ObjName As String = Path.ChangeExtension(FileName, Nothing) & "-Bounding.obj"
         CloseMessages()
-        GlobalFunctions.IsSecretVersion = True
-        Dim f As New MEfrm
-        f.Show()
-        GlobalFunctions.IsSecretVersion = False
+        Dim f As MEfrm = UnlockedInjector()
         f.FileText2.Text = FileName
         f.LoadFileButton2.PerformClick()
         Assert.Equal({"v 4 5 6"}, File.ReadAllLines(ObjName))
@@ -64,6 +72,41 @@ Public Class ModelTests
         Dim Model As New M2Class With {.FileLoc = FileName}
         Model.PopulateM2Data(True, True, True)
         Assert.Equal({1.5F, 2.0F, -3.0F}, {Model.M2File.Bounding(0, 0).Value, Model.M2File.Bounding(0, 1).Value, Model.M2File.Bounding(0, 2).Value})
+    End Sub
+
+    <Fact>
+    Sub BoundingTabGivesGeneratedNormalsARoomOfTheirOwnAndLetsGoOfTheModelOnAnError()
+        Dim FileName As String = Path.Combine(NewGlobalPath(), "Test.m2")
+        Dim ObjName As String = Path.ChangeExtension(FileName, ".obj")
+        ' Two faces, three vertices and one normal, with other data right after the normal.
+        Dim m As M2Maker = MakeM2(FileName)
+        Dim Faces As Integer = m.Add(CShort(32767), CShort(1), CShort(2), CShort(0), CShort(2), CShort(1))
+        m.Put(236, 6, Faces)
+        m.Put(244, 3, m.Add(0.0F, 0.0F, 0.0F, 1.0F, 0.0F, 0.0F, 0.0F, 1.0F, 0.0F))
+        m.Put(252, 1, m.Add(0.0F, 0.0F, 1.0F))
+        Dim Behind As Integer = m.Add(7, 8, 9)
+        m.Save(FileName)
+        CloseMessages()
+        Dim f As MEfrm = UnlockedInjector()
+        f.FileText2.Text = FileName
+        f.ObjFile2.Text = ObjName
+        ' A stored index past the OBJ's range, then a face of two indices: both end in the error.
+        f.LoadFileButton2.PerformClick()
+        File.OpenWrite(FileName).Close()
+        File.WriteAllLines(ObjName, {"v 0 0 0", "f 1 2"})
+        f.SetObj2.PerformClick()
+        File.OpenWrite(FileName).Close()
+        m.Body(Faces - m.Header.Length) = 0 : m.Body(Faces - m.Header.Length + 1) = 0
+        m.Save(FileName)
+        File.WriteAllLines(ObjName, {"v 0 0 0", "v 1 0 0", "v 0 1 0", "f 1 2 3", "f 1 3 2"})
+        f.GenThem.Checked = True
+        f.SetObj2.PerformClick()
+        f.Close()
+        Assert.Equal({LangClass1.GetLangValue("Unknown1"), LangClass1.GetLangValue("Unknown1"), LangClass1.GetLangValue("YourDone")}, Messages)
+        Dim Bytes() As Byte = File.ReadAllBytes(FileName)
+        Assert.Equal({7, 8, 9}, {0, 4, 8}.Select(Function(i) BitConverter.ToInt32(Bytes, Behind + i)))
+        Assert.Equal(2, BitConverter.ToInt32(Bytes, 252))
+        Assert.Equal({0.0F, 0.0F, 1.0F}, {0, 4, 8}.Select(Function(i) BitConverter.ToSingle(Bytes, BitConverter.ToInt32(Bytes, 256) + i)))
     End Sub
 
     <Fact>
