@@ -57,6 +57,8 @@ Module BakedNpcClass1
         tR = FindExtraRefId(tDisplayId)
         ' This returns a row index, not an ID, so it can index InfoExtraArray directly.
         tF = FindExtraOffset(tR)
+        ' -1 means no row matched, and there is no texture to give.
+        If tF = -1 Then Return ""
 
         FindNpcTexture = InfoExtraArray(tF, 20)
 
@@ -67,6 +69,7 @@ Module BakedNpcClass1
     Function FindExtraRefId(ByVal tDisplayId As Integer) As Object
         Dim YesHe As Integer
         Dim tB As Integer
+        FindExtraRefId = -1
 
         tB = UBound(InfoArray)
 
@@ -82,6 +85,7 @@ Module BakedNpcClass1
     Function FindExtraOffset(ByVal ExtraRefId As Integer) As Object
         Dim YesHe As Integer
         Dim tB As Integer
+        FindExtraOffset = -1
 
         tB = UBound(InfoExtraArray)
 

@@ -16,20 +16,23 @@ Module MFClass
         ReDim ItemInfoArray(x, 4)
         Dim reader As New StreamReader(GlobalPath & "\Data\Batch\items.txt")
 
-        i = 0
-        While reader.EndOfStream = False
-            ' Lets the form repaint during a long read; the caller disables the form so clicks
-            ' cannot re-enter.
-            System.Windows.Forms.Application.DoEvents()
-            temp = LCase(reader.ReadLine)
-            ' A line with fewer than three comma fields throws at tempstr(2).
-            tempstr = Split(temp, ",")
-            ItemInfoArray(i, 1) = tempstr(0)
-            ItemInfoArray(i, 2) = tempstr(1)
-            ItemInfoArray(i, 3) = tempstr(2)
-            i += 1
-        End While
-        reader.Close()
+        Try
+            i = 0
+            While reader.EndOfStream = False
+                ' Lets the form repaint during a long read; the caller disables the form so clicks
+                ' cannot re-enter.
+                System.Windows.Forms.Application.DoEvents()
+                temp = LCase(reader.ReadLine)
+                ' A line with fewer than three comma fields throws at tempstr(2).
+                tempstr = Split(temp, ",")
+                ItemInfoArray(i, 1) = tempstr(0)
+                ItemInfoArray(i, 2) = tempstr(1)
+                ItemInfoArray(i, 3) = tempstr(2)
+                i += 1
+            End While
+        Finally
+            reader.Close()
+        End Try
 
     End Sub
 

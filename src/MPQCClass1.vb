@@ -68,26 +68,28 @@ Module MPQCClass1
         Dim FS As IO.StreamReader, tStr As String, tArray() As String
         FS = New IO.StreamReader(GlobalFunctions.GlobalPath & "\Data\Batch\items.txt")
 
-        Do Until FS.EndOfStream
-            Application.DoEvents()
-            tStr = LCase(FS.ReadLine)
-            ' Expects "displayID,subID,name", for example "1234,24,arrow", which goes to Ammo.
-            ' Text after a third comma is dropped.
-            tArray = Split(tStr, ",")
-            Call AddModelToStack(CInt(tArray(0)), CInt(tArray(1)), tArray(2))
-        Loop
-
-        FS.Close()
+        Try
+            Do Until FS.EndOfStream
+                Application.DoEvents()
+                tStr = LCase(FS.ReadLine)
+                ' Expects "displayID,subID,name", for example "1234,24,arrow", which goes to Ammo.
+                ' Text after a third comma is dropped, and a line with fewer fields is skipped.
+                tArray = Split(tStr, ",")
+                If UBound(tArray) >= 2 Then Call AddModelToStack(CInt(tArray(0)), CInt(tArray(1)), tArray(2))
+            Loop
+        Finally
+            FS.Close()
+        End Try
     End Sub
     'Adds actual file info
     Public Sub AddModelToStack(ByVal tDisplayID As Integer, ByVal tSubId As Integer, ByVal tName As String)
         Dim tString As String = "Item\ObjectComponents\", i As Integer, tIndex As Integer
 
-        ' FindIndex returns 0 when no row matches, so an unknown display ID takes the first row's
-        ' paths.
+        ' FindIndex returns -1 when no row matches, so an unknown display ID adds no item.
         tIndex = FindIndex(tDisplayID)
 
         'Make sure that the model exists on the left
+        If tIndex = -1 Then Exit Sub
         If Len(MyWDB(tIndex).ModelLeft) = 0 Then Exit Sub
 
         ' Sub IDs 24, 1, 14 and 3 pick a slot. Any other value is treated as a weapon.
@@ -169,5 +171,6 @@ Module MPQCClass1
                 Return i
             End If
         Next i
+        Return -1
     End Function
 End Module

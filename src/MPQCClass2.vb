@@ -22,22 +22,26 @@ Module MPQCClass2
         Dim FS As IO.StreamReader, tStr As String, tArray() As String, tCount As Integer
 
         FS = New IO.StreamReader(GlobalFunctions.GlobalPath & "\Data\Batch\" & ItemsFileName)
-        tCount = 0
-        Do Until FS.EndOfStream
-            Application.DoEvents()
-            ReDim Preserve RealInfo(tCount)
-            tStr = FS.ReadLine
-            ' Fields after the third colon are ignored. A line with fewer than three fields fails
-            ' here.
-            tArray = Split(tStr, ":")
+        ' Starts empty, so an empty file lists nothing rather than the previous file's entries.
+        ReDim RealInfo(-1)
+        Try
+            tCount = 0
+            Do Until FS.EndOfStream
+                Application.DoEvents()
+                ReDim Preserve RealInfo(tCount)
+                tStr = FS.ReadLine
+                ' Fields after the third colon are ignored. A line with fewer than three fields fails
+                ' here.
+                tArray = Split(tStr, ":")
 
-            RealInfo(tCount).Name = tArray(0)
-            RealInfo(tCount).Model = tArray(1)
-            RealInfo(tCount).BLP = tArray(2)
-            tCount = tCount + 1
-        Loop
-
-        FS.Close()
+                RealInfo(tCount).Name = tArray(0)
+                RealInfo(tCount).Model = tArray(1)
+                RealInfo(tCount).BLP = tArray(2)
+                tCount = tCount + 1
+            Loop
+        Finally
+            FS.Close()
+        End Try
 
     End Sub
 

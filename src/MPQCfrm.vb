@@ -112,7 +112,7 @@ Public Class MPQCfrm
 
     Private Sub MakeMPQbtb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MakeMPQbtb.Click
         Dim ItemDir As String
-        If CheckBox1.Checked Then
+        If CheckBox1.Checked And Len(MPQPath.Text) > 0 Then
             Dim Temp As String = ItemsList.Text
             Dim Itemname As String() = Split(Temp, " -- ")
             ' Puts the archive next to MPQPath, named after the item, for example "C:\out\x.mpq"
@@ -122,9 +122,9 @@ Public Class MPQCfrm
             ItemDir = MPQPath.Text
         End If
         If IsLoaded Then
-            ' Only the archive, model and main texture paths are required; extra texture fields
-            ' are not checked here.
-            If Len(ItemDir) = 0 Or Len(M2Path.Text) = 0 Or Len(BLPPath.Text) = 0 Then
+            ' Only the archive, model and main texture paths and a chosen item are required; extra
+            ' texture fields are not checked here.
+            If Len(ItemDir) = 0 Or Len(M2Path.Text) = 0 Or Len(BLPPath.Text) = 0 Or Len(CStr(Info2.Tag)) = 0 Then
                 Call GlobalFunctions.ThrowError("Please Check Fields", False, GlobalFunctions.NullEX)
                 Exit Sub
             End If
@@ -177,7 +177,7 @@ Public Class MPQCfrm
         If Len(M2Path.Text) > 0 Then myFD.InitialDirectory = IO.Path.GetDirectoryName(M2Path.Text)
         myFD.Filter = "Model " & _
             LangClass1.GetLangValue("Files") & " (*.m2)|*.m2|All " & _
-            LangClass1.GetLangValue("Files") & " (*.m2)|*.m2"
+            LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         ' FilterIndex is 1-based, so 2 selects the second filter entry.
         myFD.FilterIndex = 2
         myFD.RestoreDirectory = True
@@ -196,7 +196,7 @@ Public Class MPQCfrm
         If Len(BLPPath.Text) > 0 Then myFD.InitialDirectory = IO.Path.GetDirectoryName(BLPPath.Text)
         myFD.Filter = "BLP " & _
             LangClass1.GetLangValue("Files") & " (*.blp)|*.blp|All " & _
-            LangClass1.GetLangValue("Files") & " (*.blp)|*.blp"
+            LangClass1.GetLangValue("Files") & " (*.*)|*.*"
         myFD.FilterIndex = 2
         myFD.RestoreDirectory = True
         If myFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -234,9 +234,10 @@ Public Class MPQCfrm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadListbtb.Click
-        ' Loads the chosen list without rebuilding it; IsLoaded is left unchanged.
+        ' Loads the chosen list without rebuilding it.
         MPQCClass2.ItemsFileName = ListCombo.Text
         MPQCClass2.PopulateList(ItemsList)
+        IsLoaded = True
     End Sub
 
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ListCombo.KeyPress

@@ -64,6 +64,9 @@ Public Class FindersTests
         ExtractFiles(f.MaleBlp.Text, Game, Path.Combine(Root, "npc.blp"), "Male")
         Assert.Equal(File.ReadAllText(Path.Combine(Root, "Data", "Ads", "MES.txt")), File.ReadAllText(Path.Combine(Root, "npcMale-common.blp")))
         Assert.False(File.Exists(Path.Combine(Root, "npcMale-patch.blp")))
+        ' A display ID with no row has no texture.
+        f.ResultList.SelectedIndex = f.ResultList.Items.Add("Nobody,999,0")
+        Assert.Equal("", f.MaleBlp.Text)
         f.Close()
     End Sub
 
@@ -78,18 +81,26 @@ Public Class FindersTests
         ' A rebuild writes the list afresh.
         MPQCClass1.MakePathFile()
         Dim Lines() As String = File.ReadAllLines(Path.Combine(Root, "Data", "Batch", "Items-Path1.txt"))
-        Assert.Equal(3, Lines.Length)
-        Assert.Equal("worn buckler:Item\ObjectComponents\shield\Shield_Buckler_A_01.m2:Item\ObjectComponents\shield\Shield_Buckler_A_01Brown.blp", Lines(2))
-        f.ItemsList.SelectedItem = "worn buckler -- 2"
+        ' The large axe's display ID has no row, so it is not listed.
+        Assert.Equal(2, Lines.Length)
+        Assert.Equal("worn buckler:Item\ObjectComponents\shield\Shield_Buckler_A_01.m2:Item\ObjectComponents\shield\Shield_Buckler_A_01Brown.blp", Lines(1))
         File.WriteAllText(Path.Combine(Root, "m.m2"), "model")
         File.WriteAllText(Path.Combine(Root, "t.blp"), "texture")
         f.M2Path.Text = Path.Combine(Root, "m.m2")
         f.BLPPath.Text = Path.Combine(Root, "t.blp")
+        ' Refused with no item chosen, then with no archive path for the archive named after the item.
+        f.MPQPath.Text = Path.Combine(Root, "item.mpq")
+        f.MakeMPQbtb.PerformClick()
+        f.ItemsList.SelectedItem = "worn buckler -- 1"
+        f.CheckBox1.Checked = True
+        f.MPQPath.Text = ""
+        f.MakeMPQbtb.PerformClick()
+        f.CheckBox1.Checked = False
         f.MPQPath.Text = Path.Combine(Root, "item.mpq")
         f.MakeMPQbtb.PerformClick()
         Assert.Equal("model", File.ReadAllText(FromMpq(f.MPQPath.Text, "item\objectcomponents\shield\shield_buckler_a_01.m2")))
         Assert.Equal("texture", File.ReadAllText(FromMpq(f.MPQPath.Text, "item\objectcomponents\shield\shield_buckler_a_01brown.blp")))
-        Assert.Equal(Enumerable.Repeat(LangClass1.GetLangValue("YourDone"), 2), Messages)
+        Assert.Equal({LangClass1.GetLangValue("YourDone"), "Please Check Fields", "Please Check Fields", LangClass1.GetLangValue("YourDone")}, Messages)
         f.Close()
     End Sub
 
