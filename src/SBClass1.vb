@@ -191,12 +191,13 @@ Module SBClass1
     End Sub
 
     ''' <summary>
-    ''' Zeroes columns 1 to 34 of the 18 rows from tStart * 18 to tStart * 18 + 17.
+    ''' Zeroes columns 1 to 34 of the 18 rows from tStart * 18 + 1 to tStart * 18 + 18, the rows
+    ''' PopulateLightInt lists.
     ''' </summary>
     Public Sub BlankIt(ByVal tStart As Integer)
         Dim X, Y As Integer
         X = tStart * 18
-        For Y = 0 To 17
+        For Y = 1 To 18
             For Z As Integer = 1 To 34
                 LightInt(X + Y, Z) = 0
             Next

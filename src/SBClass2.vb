@@ -88,12 +88,12 @@ Module SBClass2
     ''' </summary>
     Public Sub DeleteColor(ByVal tOffset As Integer, ByVal tNumberDel As Integer)
         Dim CurrentNumber As Integer = LightInt(tOffset, 2)
-        For X As Integer = tNumberDel To CurrentNumber - 1
+        For X As Integer = tNumberDel To CurrentNumber - 2
             LightInt(tOffset, 3 + X) = LightInt(tOffset, 3 + X + 1)
             LightInt(tOffset, 20 + X) = LightInt(tOffset, 20 + X + 1)
         Next
-        LightInt(tOffset, 3 + CurrentNumber) = 3435973836
-        LightInt(tOffset, 20 + CurrentNumber) = 3435973836
+        LightInt(tOffset, 3 + CurrentNumber - 1) = 3435973836
+        LightInt(tOffset, 20 + CurrentNumber - 1) = 3435973836
         LightInt(tOffset, 2) = CurrentNumber - 1
     End Sub
 
@@ -142,7 +142,7 @@ Module SBClass2
                 Exit Function
             End If
             myNodeCl = myNode.Nodes
-            If myNodeCl.Count > 0 Then SelectByTag = SelectByTag(tTag, myNodeCl, MyTreeView)
+            If myNodeCl.Count > 0 AndAlso SelectByTag(tTag, myNodeCl, MyTreeView) Then Return True
         Next
     End Function
 End Module

@@ -33,11 +33,19 @@ Module SBPreview
 
         ' Centres the circle on iX,iY. The Single sizes are rounded to Integer.
         Dim T As New Rectangle((iX - TargetSpace / 2), (iY - TargetSpace / 2), TargetSpace, TargetSpace)
-        Graphic.FillEllipse(New SolidBrush(Color.FromArgb(100, 255, 0, 0)), T)
+        Using Spot As New SolidBrush(Color.FromArgb(100, 255, 0, 0))
+            Graphic.FillEllipse(Spot, T)
+        End Using
         T = New Rectangle((iX - TargetSpace2 / 2), (iY - TargetSpace2 / 2), TargetSpace2, TargetSpace2)
-        Graphic.FillEllipse(New SolidBrush(Color.FromArgb(75, 255, 0, 0)), T)
+        Using Spot As New SolidBrush(Color.FromArgb(75, 255, 0, 0))
+            Graphic.FillEllipse(Spot, T)
+        End Using
+        Graphic.Dispose()
         MyPicture.Refresh()
+        ' The picture shown before is disposed, unless it is SafeImage, which each spot is drawn on.
+        Dim OldPicture As Image = MyPicture.Image
         MyPicture.Image = myBitMap
+        If Not OldPicture Is SafeImage Then OldPicture.Dispose()
 
     End Sub
     Public Function ShowMap(ByVal tPath As String, ByVal MyPicture As PictureBox) As Boolean
@@ -91,8 +99,11 @@ Module SBPreview
 
                 If IO.File.Exists(FileName) = True Then
                     System.Windows.Forms.Application.DoEvents()
-                    jPic = Image.FromStream(IO.File.OpenRead(FileName))
-                    PlaceHolder.DrawImage(jPic, Loc.X, Loc.Y, TileSize, TileSize)
+                    Using Tile As IO.FileStream = IO.File.OpenRead(FileName)
+                        jPic = Image.FromStream(Tile)
+                        PlaceHolder.DrawImage(jPic, Loc.X, Loc.Y, TileSize, TileSize)
+                        jPic.Dispose()
+                    End Using
                 End If
 
                 ' Advances even for a missing tile, so any gaps keep their grid position.
@@ -103,6 +114,7 @@ Module SBPreview
             Loc.Y += TileSize
 
         Next
+        PlaceHolder.Dispose()
 
         SafeImage = myBitMap
         MyPicture.Image = myBitMap

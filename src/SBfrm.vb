@@ -270,8 +270,9 @@ Public Class SBfrm
             Else
                 DeleteColor(MyIndex, MyIndex2)
                 PopulateLightInt(Integer.Parse(IDText.Text), LightIntTree)
-                SelectByTag(MyTag2, LightIntTree.Nodes, LightIntTree)
-                If Not InStr(MyTag, "#") Then
+                ' When the deleted pair was the band's last, its slot is gone and the one before it
+                ' is selected.
+                If Not SelectByTag(MyTag2, LightIntTree.Nodes, LightIntTree) Then
                     Dim Tag3 As String
                     Tag3 = MyIndex.ToString() & "#" & (MyIndex2 - 1).ToString
                     SelectByTag(Tag3, LightIntTree.Nodes, LightIntTree)

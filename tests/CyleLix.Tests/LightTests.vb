@@ -83,4 +83,24 @@ Public Class LightTests
         Assert.Equal({"1", "480", "7"}, {LightInt(2, 2), LightInt(2, 3), LightInt(2, 20)})
         Assert.Equal({"1", "900", "8"}, {LightInt(3, 2), LightInt(3, 3), LightInt(3, 20)})
     End Sub
+
+    <Fact>
+    Sub DeletingAPairLeavesItsSlotSelectedWhenLaterBandsHavePairs()
+        Dim Folder As String = NewGlobalPath()
+        Dim Bands = {New UInteger() {180, 1, 600, 2, 720, 3}, New UInteger() {750, 5}}
+        MakeLightTables(Folder, Bands.Concat(Enumerable.Repeat(New UInteger() {}, 16)).ToArray)
+        Dim f As New SBfrm
+        f.IDText.Text = "0"
+        PopulateLightInt(0, f.LightIntTree)
+        GetType(SBfrm).GetMethod("DeleteItSub", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {"1#1", True, False})
+        Assert.Equal({"2", "720", "3"}, {LightInt(1, 2), LightInt(1, 4), LightInt(1, 21)})
+        Assert.Equal("1#1", f.LightIntTree.SelectedNode.Tag)
+    End Sub
+
+    <Fact>
+    Sub SkyBoxMapLetsGoOfItsTileImages()
+        Dim Tiles As String = Path.Combine(NewGlobalPath(), "Data", "Maps", "Testland")
+        Assert.True(ShowMap(Tiles & Path.DirectorySeparatorChar, New PictureBox))
+        File.OpenWrite(Path.Combine(Tiles, "map32_32.jpg")).Close()
+    End Sub
 End Class
