@@ -20,6 +20,10 @@ Module WDBWebStuff
         Dim xmlNodes As XmlNodeList = XMLP.SelectNodes("/page/characterInfo/characterTab/items/item")
         Dim I, itemId, itemSlot As Integer
 
+        ' Slots absent from this profile are left empty.
+        For I = 0 To UBound(ChrData)
+            ChrData(I, 2) = Nothing
+        Next
         I = 0
         For Each MyNode As XmlNode In xmlNodes
             itemId = CInt(MyNode.Attributes.GetNamedItem("id").Value)
@@ -27,7 +31,6 @@ Module WDBWebStuff
 
             ' Slot -1 goes to row 19, the ammo row; any other slot outside 0 to 19 throws.
             If itemSlot = -1 Then itemSlot = 19
-            ' Slots absent from the profile keep the item ID from the previous load.
             ChrData(itemSlot, 2) = itemId
 
             I += 1

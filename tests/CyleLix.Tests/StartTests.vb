@@ -10,7 +10,7 @@ Public Class StartTests
     ''' Serves Folder with python's http.server on a free 127.0.0.1 port and points the Url and
     ''' Counter settings at it.
     ''' </summary>
-    Private Function Serve(ByVal Folder As String) As Process
+    Public Shared Function Serve(ByVal Folder As String) As Process
         Dim l As New TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
         Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port

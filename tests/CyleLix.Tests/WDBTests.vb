@@ -33,13 +33,52 @@ Public Class WDBTests
         Assert.Equal("Hearthstone -- 1", f.OtherList.Items(1))
         f.MainList.SelectedIndex = 1
         Assert.Equal("101", f.FieldGrid.Rows(2).Cells(1).Value)
+        ' A value that is not a number is refused, and the file is let go for the reload.
+        f.FieldGrid.Rows(2).Cells(1).Value = "x"
+        CloseMessages()
+        f.SaveBt.PerformClick()
+        Assert.Equal(LangClass1.GetLangValue("Unknown1"), Messages.Single)
+        Assert.Equal("101", f.FieldGrid.Rows(2).Cells(1).Value)
         f.FieldGrid.Rows(2).Cells(1).Value = "555"
         f.SaveBt.PerformClick()
         ' Record 1 starts at 53; its display ID follows five ints and "Shield" with four terminators.
         Assert.Equal(555, BitConverter.ToInt32(File.ReadAllBytes(f.FileTxt.Text), 53 + 20 + 10))
         Assert.Equal("555", f.FieldGrid.Rows(2).Cells(1).Value)
         Assert.Equal("Shield -- 0", f.SavedList.Items.Cast(Of String).Single)
+
+        ' A last record cut off in its name ends the load with the error, the form usable again.
+        Using s As FileStream = File.Open(f.FileTxt.Text, FileMode.Append)
+            s.Write(BitConverter.GetBytes(12), 0, 4)
+            s.Write(Text.Encoding.ASCII.GetBytes(New String("z"c, 22)), 0, 22)
+        End Using
+        CloseMessages()
+        LoadWDBInfo(f.FileTxt.Text, f.MainList, f.OtherList, f)
+        Assert.Equal(LangClass1.GetLangValue("Unknown1"), Messages.Single)
+        Assert.True(f.Enabled)
+        Assert.False(WDBLoaded)
+        File.OpenWrite(f.FileTxt.Text).Close()
         f.Close()
+    End Sub
+
+    <Fact>
+    Sub ArmoryListShowsTheItemsOfTheLastProfileLoaded()
+        Dim Web As String = Directory.CreateDirectory(Path.Combine(NewGlobalPath(), "web")).FullName
+        Dim Page = Function(Items As String) "<page><characterInfo><characterTab><items>" & Items & "</items></characterTab></characterInfo></page>"
+        File.WriteAllText(Path.Combine(Web, "a.xml"), Page("<item id=""25"" slot=""0"" /><item id=""40"" slot=""4"" />"))
+        File.WriteAllText(Path.Combine(Web, "b.xml"), Page("<item id=""26"" slot=""0"" />"))
+        Dim p As Diagnostics.Process = StartTests.Serve(Web)
+        Dim f As New WDBfrm
+        Try
+            f.Show()
+            For Each Name In {"a.xml", "b.xml"}
+                f.ArmoryTxt.Text = GetValue("Url", True).Replace("version.txt", Name)
+                f.ArmoryBt.PerformClick()
+            Next
+            Assert.Equal({"Head -- 26", "Chest -- "}, {f.ArmoryList.Items(0), f.ArmoryList.Items(4)})
+        Finally
+            p.Kill()
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
