@@ -10,28 +10,32 @@ Module CSVConvertClass1
 
         Dim objReader As New System.IO.StreamReader(CVSFile)
 
-        Do While Not objReader.EndOfStream
+        Try
+            Do While Not objReader.EndOfStream
 
-            System.Windows.Forms.Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
 
-            strData = RemoveBrackets(objReader.ReadLine())
+                strData = RemoveBrackets(objReader.ReadLine())
 
-            ' Lines starting with "[" end up empty and are skipped.
-            If Len(strData) > 0 Then
-                ' Lines with fewer than five fields make sData(4) throw.
-                sData = Split(strData, ",")
+                ' Lines starting with "[" end up empty and are skipped.
+                If Len(strData) > 0 Then
+                    ' Lines with fewer than five fields make sData(4) throw.
+                    sData = Split(strData, ",")
 
-                ' Replacements run in order on the lowercased template, so values inserted earlier
-                ' can be rewritten by later tokens.
-                sNewString = LCase(SaveString)
-                sNewString = Replace(sNewString, "ii", sData(0))
-                sNewString = Replace(sNewString, "di", sData(1))
-                sNewString = Replace(sNewString, "is", sData(4))
-                sNewString = Replace(sNewString, "in", sData(UBound(sData)))
-                WriteToFile2(sNewString, SaveFile)
-            End If
+                    ' Replacements run in order on the lowercased template, so values inserted earlier
+                    ' can be rewritten by later tokens.
+                    sNewString = LCase(SaveString)
+                    sNewString = Replace(sNewString, "ii", sData(0))
+                    sNewString = Replace(sNewString, "di", sData(1))
+                    sNewString = Replace(sNewString, "is", sData(4))
+                    sNewString = Replace(sNewString, "in", sData(UBound(sData)))
+                    WriteToFile2(sNewString, SaveFile)
+                End If
 
-        Loop
+            Loop
+        Finally
+            objReader.Close()
+        End Try
 
     End Sub
 

@@ -19,30 +19,33 @@ Module DBCClassArray
         ' opened.
         tWDBHeader = DBCClassOpen.GetDBCHeader(tFile)
 
-        mStream = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        mStream = New FileStream(tFile, FileMode.Open, FileAccess.Read)
         mBinary = New BinaryReader(mStream)
-        mGetType = Split(ReadString, ",")
+        Try
+            mGetType = Split(ReadString, ",")
 
-        ReDim tTemp(tWDBHeader.Records - 1, UBound(mGetType))
-        mStream.Position = 20
-        For Rec As Integer = 0 To tWDBHeader.Records - 1
-            ' The position is reset for each record, so fields left unread at the end of a record
-            ' do not shift the next one.
-            mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
-            For Curr As Integer = 0 To UBound(mGetType)
-                ' A type name not listed here leaves the cell Nothing and reads no bytes, so later
-                ' columns come from earlier offsets.
-                Select Case LCase(mGetType(Curr))
-                    Case "int" : tTemp(Rec, Curr) = CStr(mBinary.ReadInt32)
-                    Case "float" : tTemp(Rec, Curr) = CStr(mBinary.ReadSingle)
-                    ' GetDBCString returns the stream to just past the offset field, keeping the
-                    ' following columns aligned.
-                    Case "string" : tTemp(Rec, Curr) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
-                    Case "bool" : tTemp(Rec, Curr) = CStr(mBinary.ReadInt32)
-                End Select
+            ReDim tTemp(tWDBHeader.Records - 1, UBound(mGetType))
+            mStream.Position = 20
+            For Rec As Integer = 0 To tWDBHeader.Records - 1
+                ' The position is reset for each record, so fields left unread at the end of a record
+                ' do not shift the next one.
+                mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
+                For Curr As Integer = 0 To UBound(mGetType)
+                    ' A type name not listed here leaves the cell Nothing and reads no bytes, so later
+                    ' columns come from earlier offsets.
+                    Select Case LCase(mGetType(Curr))
+                        Case "int" : tTemp(Rec, Curr) = CStr(mBinary.ReadInt32)
+                        Case "float" : tTemp(Rec, Curr) = CStr(mBinary.ReadSingle)
+                        ' GetDBCString returns the stream to just past the offset field, keeping the
+                        ' following columns aligned.
+                        Case "string" : tTemp(Rec, Curr) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
+                        Case "bool" : tTemp(Rec, Curr) = CStr(mBinary.ReadInt32)
+                    End Select
+                Next
             Next
-        Next
-        mStream.Close()
+        Finally
+            mStream.Close()
+        End Try
         Return tTemp
     End Function
 
@@ -59,33 +62,36 @@ Module DBCClassArray
 
         tWDBHeader = DBCClassOpen.GetDBCHeader(tFile)
 
-        mStream = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        mStream = New FileStream(tFile, FileMode.Open, FileAccess.Read)
         mBinary = New BinaryReader(mStream)
-        mGetType = Split(ReadString, ",")
+        Try
+            mGetType = Split(ReadString, ",")
 
-        ' The third dimension runs 0 to 2, and slot 0 is never filled.
-        ReDim tTemp(tWDBHeader.Records - 1, UBound(mGetType), 2)
-        mStream.Position = 20
-        For Rec As Integer = 0 To tWDBHeader.Records - 1
-            mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
-            For Curr As Integer = 0 To UBound(mGetType)
-                Select Case LCase(mGetType(Curr))
-                    Case "int"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
-                    Case "float"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadSingle)
-                    Case "string"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
-                    Case "bool"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
-                End Select
+            ' The third dimension runs 0 to 2, and slot 0 is never filled.
+            ReDim tTemp(tWDBHeader.Records - 1, UBound(mGetType), 2)
+            mStream.Position = 20
+            For Rec As Integer = 0 To tWDBHeader.Records - 1
+                mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
+                For Curr As Integer = 0 To UBound(mGetType)
+                    Select Case LCase(mGetType(Curr))
+                        Case "int"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
+                        Case "float"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadSingle)
+                        Case "string"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
+                        Case "bool"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
+                    End Select
+                Next
             Next
-        Next
-        mStream.Close()
+        Finally
+            mStream.Close()
+        End Try
         Return tTemp
     End Function
 
@@ -102,34 +108,37 @@ Module DBCClassArray
 
         tWDBHeader = DBCClassOpen.GetDBCHeader(tFile)
 
-        mStream = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        mStream = New FileStream(tFile, FileMode.Open, FileAccess.Read)
         mBinary = New BinaryReader(mStream)
-        tFieldCount = tWDBHeader.Fields - 1
+        Try
+            tFieldCount = tWDBHeader.Fields - 1
 
-        ReDim tTemp(tWDBHeader.Records - 1, tFieldCount, 2)
-        mStream.Position = 20
-        For Rec As Integer = 0 To tWDBHeader.Records - 1
-            mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
-            For Curr As Integer = 0 To tFieldCount
-                ' Unlike the other loaders there is no LCase here, so the type name must already
-                ' be lower case.
-                Select Case ReadString 'Get Type
-                    Case "int"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
-                    Case "float"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadSingle)
-                    Case "string"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
-                    Case "bool"
-                        tTemp(Rec, Curr, 1) = CStr(mStream.Position)
-                        tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
-                End Select
+            ReDim tTemp(tWDBHeader.Records - 1, tFieldCount, 2)
+            mStream.Position = 20
+            For Rec As Integer = 0 To tWDBHeader.Records - 1
+                mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
+                For Curr As Integer = 0 To tFieldCount
+                    ' Unlike the other loaders there is no LCase here, so the type name must already
+                    ' be lower case.
+                    Select Case ReadString 'Get Type
+                        Case "int"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
+                        Case "float"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadSingle)
+                        Case "string"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = DBCClassOpen.GetDBCString(mStream, tWDBHeader.StringBlockOffset)
+                        Case "bool"
+                            tTemp(Rec, Curr, 1) = CStr(mStream.Position)
+                            tTemp(Rec, Curr, 2) = CStr(mBinary.ReadInt32)
+                    End Select
+                Next
             Next
-        Next
-        mStream.Close()
+        Finally
+            mStream.Close()
+        End Try
         Return tTemp
     End Function
 End Module

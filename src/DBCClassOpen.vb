@@ -6,9 +6,7 @@ Imports System.IO
 Module DBCClassOpen
     'Get DBC Header
     Public Function GetDBCHeader(ByVal tFile As String) As DBCVars.DBCHeader
-        ' The file is opened for both reading and writing, even though this method only reads the
-        ' header.
-        Dim mStream As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        Dim mStream As New FileStream(tFile, FileMode.Open, FileAccess.Read)
         Dim mBinary As New BinaryReader(mStream)
 
         Dim tWDBHeader As New DBCVars.DBCHeader
@@ -33,7 +31,7 @@ Module DBCClassOpen
 
     'Read DBC Value
     Public Function ReadDBCValue(ByVal tWDBHeader As DBCVars.DBCHeader, ByVal tFile As String, ByVal tRecord As Integer, ByVal tField As Integer, ByVal tType As String) As String
-        Dim mStream As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
+        Dim mStream As New FileStream(tFile, FileMode.Open, FileAccess.Read)
         Dim mBinary As New BinaryReader(mStream)
 
         'Define a record and it's type

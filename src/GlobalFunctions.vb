@@ -279,6 +279,7 @@ Module GlobalFunctions
             Do While Not Reader.EndOfStream
                 strHTML = strHTML & Reader.ReadLine & vbCrLf
             Loop
+            Reader.Close()
             Return strHTML
 
         Catch ex As System.Net.WebException
@@ -324,6 +325,7 @@ Module GlobalFunctions
             Do While Not Reader.EndOfStream
                 strHTML = strHTML & Reader.ReadLine & vbCrLf
             Loop
+            Reader.Close()
             Return strHTML
 
         Catch ex As System.Exception
@@ -510,12 +512,13 @@ Module GlobalFunctions
                     If Not Int32.Parse(myArray(0)) <= MyVersion Then
                         MyVersion = Int32.Parse(myArray(0))
                     End If
-                    If MyVersion > CurrentVersion Then
+                    If Int32.Parse(myArray(0)) > CurrentVersion Then
                         HasWhatsNew = True
                         MyString = MyString & myArray(1) & vbCrLf
                     End If
                 End If
             End While
+            Reader.Close()
 
             ' A local version above every listed one counts as a beta.
             If CurrentVersion > MyVersion Then

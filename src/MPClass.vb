@@ -13,25 +13,27 @@ Module MPClass
         Dim binReader As New System.IO.BinaryReader(nFile)
         Dim binWriter As New System.IO.BinaryWriter(nFile)
 
-        nFile.Position = 264 ' nLookupsCount
-        lLookupsCount = binReader.ReadInt32
-        nFile.Position = 272 ' nLookupsIndex
-        lLookupsIndex = binReader.ReadInt32
+        Try
+            nFile.Position = 264 ' nLookupsCount
+            lLookupsCount = binReader.ReadInt32
+            nFile.Position = 272 ' nLookupsIndex
+            lLookupsIndex = binReader.ReadInt32
 
-        nFile.Position = lLookupsIndex
-        binWriter.Write(lType)
+            nFile.Position = lLookupsIndex
+            binWriter.Write(lType)
 
-        ' The value read from offset 264 is used as the record's file position; the record is a
-        ' 4-byte zero, the bone, then X, Y, Z, 20 bytes in all.
-        nFile.Position = lLookupsCount
-        ' This Int32 zero is the type field ReadM2File checks, so the saved values read back.
-        binWriter.Write(lUnknown)
-        binWriter.Write(lBone)
-        binWriter.Write(tX)
-        binWriter.Write(tY)
-        binWriter.Write(tZ)
-
-        nFile.Close()
+            ' The value read from offset 264 is used as the record's file position; the record is a
+            ' 4-byte zero, the bone, then X, Y, Z, 20 bytes in all.
+            nFile.Position = lLookupsCount
+            ' This Int32 zero is the type field ReadM2File checks, so the saved values read back.
+            binWriter.Write(lUnknown)
+            binWriter.Write(lBone)
+            binWriter.Write(tX)
+            binWriter.Write(tY)
+            binWriter.Write(tZ)
+        Finally
+            nFile.Close()
+        End Try
 
     End Sub
 
@@ -45,28 +47,30 @@ Module MPClass
         Dim binReader As New System.IO.BinaryReader(nFile)
         Dim binWriter As New System.IO.BinaryWriter(nFile)
 
-        nFile.Position = 264 ' nLookupsCount
-        lLookupsCount = binReader.ReadInt32
-        nFile.Position = 272 ' nLookupsIndex
-        lLookupsIndex = binReader.ReadInt32
-        nFile.Position = lLookupsCount
-        lType = binReader.ReadInt32
+        Try
+            nFile.Position = 264 ' nLookupsCount
+            lLookupsCount = binReader.ReadInt32
+            nFile.Position = 272 ' nLookupsIndex
+            lLookupsIndex = binReader.ReadInt32
+            nFile.Position = lLookupsCount
+            lType = binReader.ReadInt32
 
-        ' Any nonzero type shows "??" and leaves the bone box unchanged.
-        If lType = 0 Then
-            ' Skips the 4-byte type field; X, Y, Z follow the bone as Singles.
-            nFile.Position = lLookupsCount + 4
-            tBone.Text = CStr(binReader.ReadInt32)
-            tX.Text = CStr(binReader.ReadSingle)
-            tY.Text = CStr(binReader.ReadSingle)
-            tZ.Text = CStr(binReader.ReadSingle)
-        Else
-            tX.Text = "??"
-            tY.Text = "??"
-            tZ.Text = "??"
-        End If
-
-        nFile.Close()
+            ' Any nonzero type shows "??" and leaves the bone box unchanged.
+            If lType = 0 Then
+                ' Skips the 4-byte type field; X, Y, Z follow the bone as Singles.
+                nFile.Position = lLookupsCount + 4
+                tBone.Text = CStr(binReader.ReadInt32)
+                tX.Text = CStr(binReader.ReadSingle)
+                tY.Text = CStr(binReader.ReadSingle)
+                tZ.Text = CStr(binReader.ReadSingle)
+            Else
+                tX.Text = "??"
+                tY.Text = "??"
+                tZ.Text = "??"
+            End If
+        Finally
+            nFile.Close()
+        End Try
 
     End Sub
 

@@ -15,21 +15,25 @@ Module Mics_Functions
         Dim LineCounter As Integer
         Dim LineRead As String
 
-        LineCounter = 0
-        Do While (Not sr.EndOfStream)
-            Application.DoEvents()
+        Try
+            LineCounter = 0
+            Do While (Not sr.EndOfStream)
+                Application.DoEvents()
 
 
-            LineRead = sr.ReadLine()
-            ColumData = Split(LineRead, ",")
+                LineRead = sr.ReadLine()
+                ColumData = Split(LineRead, ",")
 
-            ReDim Preserve ACNames(LineCounter)
-            ACNames(LineCounter) = ColumData(1)
+                ReDim Preserve ACNames(LineCounter)
+                ACNames(LineCounter) = ColumData(1)
 
-            LineCounter += 1
+                LineCounter += 1
 
 
-        Loop
+            Loop
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     Public Sub LoadBoneLookUp(ByVal tMax As Integer)

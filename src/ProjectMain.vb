@@ -412,7 +412,9 @@ Public Class ProjectMain
             CurrentAd = CurrentAd + 1
         End If
         AdPath = GlobalPath & "\Data\Ads\" & AdData(CurrentAd, 1)
+        Dim OldAd As Image = AdBox.Image
         AdBox.Image = Image.FromFile(AdPath.Replace("\", Path.DirectorySeparatorChar))
+        OldAd.Dispose()
 
     End Sub
     Private Sub LoadAds()

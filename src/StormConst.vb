@@ -194,6 +194,6 @@ Public Const ERROR_ALREADY_EXISTS      As Integer = 183
 Public Const ERROR_CAN_NOT_COMPLETE    As Integer = 1003
 Public Const ERROR_PARAMETER_QUOTA_EXCEEDED As Integer = 1283    ' Error quota exceeded while adding file
 Public Const ERROR_FILE_CORRUPT        As Integer = 1392
-Public Const ERROR_INSUFFICIENT_BUFFER As Integer = 4999          ' Insufficient buffer for returning data
+Public Const ERROR_INSUFFICIENT_BUFFER As Integer = 122           ' Insufficient buffer for returning data
 
 End Module

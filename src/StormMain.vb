@@ -1,14 +1,15 @@
 Module StormMain
     ''' <summary>
-    ''' The archive is reopened and closed on every call.
+    ''' The archive is reopened and closed on every call. Returns False when the archive could not
+    ''' be opened or the file was not extracted.
     ''' </summary>
-    Public Sub MPQExtractFile(ByVal MPQFile As String, ByVal FileInMpq As String, ByVal SaveAs As String)
+    Public Function MPQExtractFile(ByVal MPQFile As String, ByVal FileInMpq As String, ByVal SaveAs As String) As Boolean
         Dim ThehMpq As Integer
-        SFileOpenArchive(MPQFile, SFILE_OPEN_FROM_MPQ, 0, ThehMpq)
-        SFileExtractFile(ThehMpq, FileInMpq, SaveAs)
+        If SFileOpenArchive(MPQFile, SFILE_OPEN_FROM_MPQ, 0, ThehMpq) = 0 Then Return False
+        MPQExtractFile = SFileExtractFile(ThehMpq, FileInMpq, SaveAs) <> 0
         SFileCloseArchive(ThehMpq)
 
-    End Sub
+    End Function
 
     Public Function MPQAddFile(ByVal SaveMpq As String, ByVal FileToAdd As String, ByVal FilePath As String)
 

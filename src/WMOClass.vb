@@ -15,86 +15,89 @@ Friend Module WMOClass
         Dim ReadChunkName As String
         Dim ReadChunkSize As Integer
 
-        'scroll past MVER chunk
-        FStream.Position = 12
-        ' Each chunk header is a 4-byte id and a 4-byte size, so 12 skips MVER's header plus a
-        ' 4-byte body.
-        Do While FStream.Position + 4 < FStream.Length
-            ReadByte1 = BR.ReadChar
-            ReadByte2 = BR.ReadChar
-            ReadByte3 = BR.ReadChar
-            ReadByte4 = BR.ReadChar
-            ' Ids are stored byte-reversed, so bytes "DHOM" become "MOHD".
-            ReadChunkName = ReadByte4 & ReadByte3 & ReadByte2 & ReadByte1
-            ReadChunkSize = BR.ReadInt32
-            ' UCase makes the id match case-insensitive.
-            Select Case UCase(ReadChunkName)
+        Try
+            'scroll past MVER chunk
+            FStream.Position = 12
+            ' Each chunk header is a 4-byte id and a 4-byte size, so 12 skips MVER's header plus a
+            ' 4-byte body.
+            Do While FStream.Position + 4 < FStream.Length
+                ReadByte1 = BR.ReadChar
+                ReadByte2 = BR.ReadChar
+                ReadByte3 = BR.ReadChar
+                ReadByte4 = BR.ReadChar
+                ' Ids are stored byte-reversed, so bytes "DHOM" become "MOHD".
+                ReadChunkName = ReadByte4 & ReadByte3 & ReadByte2 & ReadByte1
+                ReadChunkSize = BR.ReadInt32
+                ' UCase makes the id match case-insensitive.
+                Select Case UCase(ReadChunkName)
 
-                Case "MOHD"
-                    MyWMORoot.MOHD.Size = ReadChunkSize
-                    ' Position is just past the 8-byte header, so Offset marks the start of the
-                    ' chunk's data.
-                    MyWMORoot.MOHD.Offset = FStream.Position
-                Case "MOTX"
-                    MyWMORoot.MOTX.Size = ReadChunkSize
-                    MyWMORoot.MOTX.Offset = FStream.Position
-                Case "MOMT"
-                    MyWMORoot.MOMT.Size = ReadChunkSize
-                    MyWMORoot.MOMT.Offset = FStream.Position
-                Case "MOGN"
-                    MyWMORoot.MOGN.Size = ReadChunkSize
-                    MyWMORoot.MOGN.Offset = FStream.Position
-                Case "MOGI"
-                    MyWMORoot.MOGI.Size = ReadChunkSize
-                    MyWMORoot.MOGI.Offset = FStream.Position
-                Case "MOSB"
-                    MyWMORoot.MOSB.Size = ReadChunkSize
-                    MyWMORoot.MOSB.Offset = FStream.Position
-                Case "MOPV"
-                    MyWMORoot.MOPV.Size = ReadChunkSize
-                    MyWMORoot.MOPV.Offset = FStream.Position
-                Case "MOPT"
-                    MyWMORoot.MOPT.Size = ReadChunkSize
-                    MyWMORoot.MOPT.Offset = FStream.Position
-                Case "MOPR"
-                    MyWMORoot.MOPR.Size = ReadChunkSize
-                    MyWMORoot.MOPR.Offset = FStream.Position
-                Case "MOVV"
-                    MyWMORoot.MOVV.Size = ReadChunkSize
-                    MyWMORoot.MOVV.Offset = FStream.Position
-                Case "MOVB"
-                    MyWMORoot.MOVB.Size = ReadChunkSize
-                    MyWMORoot.MOVB.Offset = FStream.Position
-                Case "MOLT"
-                    MyWMORoot.MOLT.Size = ReadChunkSize
-                    MyWMORoot.MOLT.Offset = FStream.Position
-                Case "MODS"
-                    MyWMORoot.MODS.Size = ReadChunkSize
-                    MyWMORoot.MODS.Offset = FStream.Position
-                Case "MODN"
-                    MyWMORoot.MODN.Size = ReadChunkSize
-                    MyWMORoot.MODN.Offset = FStream.Position
-                Case "MODD"
-                    MyWMORoot.MODD.Size = ReadChunkSize
-                    MyWMORoot.MODD.Offset = FStream.Position
-                Case "MFOG"
-                    MyWMORoot.MFOG.Size = ReadChunkSize
-                    MyWMORoot.MFOG.Offset = FStream.Position
-                Case "MCVP"
-                    MyWMORoot.MCVP.Size = ReadChunkSize
-                    MyWMORoot.MCVP.Offset = FStream.Position
+                    Case "MOHD"
+                        MyWMORoot.MOHD.Size = ReadChunkSize
+                        ' Position is just past the 8-byte header, so Offset marks the start of the
+                        ' chunk's data.
+                        MyWMORoot.MOHD.Offset = FStream.Position
+                    Case "MOTX"
+                        MyWMORoot.MOTX.Size = ReadChunkSize
+                        MyWMORoot.MOTX.Offset = FStream.Position
+                    Case "MOMT"
+                        MyWMORoot.MOMT.Size = ReadChunkSize
+                        MyWMORoot.MOMT.Offset = FStream.Position
+                    Case "MOGN"
+                        MyWMORoot.MOGN.Size = ReadChunkSize
+                        MyWMORoot.MOGN.Offset = FStream.Position
+                    Case "MOGI"
+                        MyWMORoot.MOGI.Size = ReadChunkSize
+                        MyWMORoot.MOGI.Offset = FStream.Position
+                    Case "MOSB"
+                        MyWMORoot.MOSB.Size = ReadChunkSize
+                        MyWMORoot.MOSB.Offset = FStream.Position
+                    Case "MOPV"
+                        MyWMORoot.MOPV.Size = ReadChunkSize
+                        MyWMORoot.MOPV.Offset = FStream.Position
+                    Case "MOPT"
+                        MyWMORoot.MOPT.Size = ReadChunkSize
+                        MyWMORoot.MOPT.Offset = FStream.Position
+                    Case "MOPR"
+                        MyWMORoot.MOPR.Size = ReadChunkSize
+                        MyWMORoot.MOPR.Offset = FStream.Position
+                    Case "MOVV"
+                        MyWMORoot.MOVV.Size = ReadChunkSize
+                        MyWMORoot.MOVV.Offset = FStream.Position
+                    Case "MOVB"
+                        MyWMORoot.MOVB.Size = ReadChunkSize
+                        MyWMORoot.MOVB.Offset = FStream.Position
+                    Case "MOLT"
+                        MyWMORoot.MOLT.Size = ReadChunkSize
+                        MyWMORoot.MOLT.Offset = FStream.Position
+                    Case "MODS"
+                        MyWMORoot.MODS.Size = ReadChunkSize
+                        MyWMORoot.MODS.Offset = FStream.Position
+                    Case "MODN"
+                        MyWMORoot.MODN.Size = ReadChunkSize
+                        MyWMORoot.MODN.Offset = FStream.Position
+                    Case "MODD"
+                        MyWMORoot.MODD.Size = ReadChunkSize
+                        MyWMORoot.MODD.Offset = FStream.Position
+                    Case "MFOG"
+                        MyWMORoot.MFOG.Size = ReadChunkSize
+                        MyWMORoot.MFOG.Offset = FStream.Position
+                    Case "MCVP"
+                        MyWMORoot.MCVP.Size = ReadChunkSize
+                        MyWMORoot.MCVP.Offset = FStream.Position
 
-                Case Else
-                    ' Unknown ids still get skipped by their size below, so scanning continues.
-                    MsgBox("bad")
-            End Select
+                    Case Else
+                        ' Unknown ids still get skipped by their size below, so scanning continues.
+                        MsgBox("bad")
+                End Select
 
 
-            ' A repeated id overwrites the earlier Size and Offset.
-            FStream.Position = FStream.Position + ReadChunkSize
-        Loop
-        ' The follow-up readers get the path, not this stream.
-        FStream.Close()
+                ' A repeated id overwrites the earlier Size and Offset.
+                FStream.Position = FStream.Position + ReadChunkSize
+            Loop
+        Finally
+            ' The follow-up readers get the path, not this stream.
+            FStream.Close()
+        End Try
         ' These run only after the whole chunk table has been scanned.
         GetMOHD(tFile, MyWMORoot)
         GetMOLT(tFile, MyWMORoot)

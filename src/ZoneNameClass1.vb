@@ -89,32 +89,35 @@ Module ZoneNameClass1
 
         Dim myFileStream As New System.IO.FileStream(WorkFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
 
-        MyReader = New System.IO.BinaryReader(myFileStream)
-        MyWriter = New System.IO.BinaryWriter(myFileStream)
+        Try
+            MyReader = New System.IO.BinaryReader(myFileStream)
+            MyWriter = New System.IO.BinaryWriter(myFileStream)
 
-        Blank = 0
+            Blank = 0
 
-        ' The new string is appended at the end of the file, past the existing string block.
-        StringBlockOffset = myFileStream.Length
+            ' The new string is appended at the end of the file, past the existing string block.
+            StringBlockOffset = myFileStream.Length
 
-        ' Example: a 400-byte block plus "Foo" becomes 400 + 3 + 1 = 404. This count holds only
-        ' because WriteString emits one byte per character.
-        NewStringBlockSize = AreaTableHeader.StringBlockSize + Len(tText) + 1 ' 1 separator after each string
-        ' This is the new string's position inside the string block. For example, a block starting
-        ' at 1000 in a 1500-byte file gives 500, which is stored in the record at tOffset.
-        RecordSize = StringBlockOffset - AreaTableHeader.StringBlockOffset
+            ' Example: a 400-byte block plus "Foo" becomes 400 + 3 + 1 = 404. This count holds only
+            ' because WriteString emits one byte per character.
+            NewStringBlockSize = AreaTableHeader.StringBlockSize + Len(tText) + 1 ' 1 separator after each string
+            ' This is the new string's position inside the string block. For example, a block starting
+            ' at 1000 in a 1500-byte file gives 500, which is stored in the record at tOffset.
+            RecordSize = StringBlockOffset - AreaTableHeader.StringBlockOffset
 
-        ' Offset 16 holds the header's string block size. It is rewritten so the size covers the
-        ' string appended below.
-        myFileStream.Position = 16
-        MyWriter.Write(NewStringBlockSize)
-        myFileStream.Position = tOffset
-        MyWriter.Write(RecordSize)
-        myFileStream.Position = StringBlockOffset
+            ' Offset 16 holds the header's string block size. It is rewritten so the size covers the
+            ' string appended below.
+            myFileStream.Position = 16
+            MyWriter.Write(NewStringBlockSize)
+            myFileStream.Position = tOffset
+            MyWriter.Write(RecordSize)
+            myFileStream.Position = StringBlockOffset
 
-        WriteString(tText, MyWriter)
-        MyWriter.Write(Blank)
-        myFileStream.Close()
+            WriteString(tText, MyWriter)
+            MyWriter.Write(Blank)
+        Finally
+            myFileStream.Close()
+        End Try
 
     End Sub
 

@@ -59,7 +59,7 @@ static int32_t winerr(DWORD code) {
     case EPERM: case EACCES: return 5;       case EBADF: return 6;
     case ENOMEM: return 8;                   case ENOTSUP: return 50;
     case EINVAL: return 87;                  case ENOSPC: return 112;
-    case EEXIST: return 183;                 case ENOBUFS: return 4999;
+    case EEXIST: return 183;                 case ENOBUFS: return 122;
     case ERROR_BAD_FORMAT: return 11;        case ERROR_NO_MORE_FILES: return 18;
     case ERROR_HANDLE_EOF: return 38;        case ERROR_FILE_CORRUPT: return 1392;
     default: return (int32_t)code;           /* ENOENT = 2, 1003 and 10000+ are the same */

@@ -12,6 +12,7 @@ Public Class CSVConvertTests
         f.ConvertBt.PerformClick()
         Assert.Equal({"1234,2,Sword", "5678,4,Shield", "91,7,Arrow "}, File.ReadAllLines(f.SaveTxt.Text))
         Assert.Equal(LangClass1.GetLangValue("YourDone"), Messages.Single)
+        File.WriteAllText(CSV, "") ' the source is let go
         f.Close()
     End Sub
 End Class

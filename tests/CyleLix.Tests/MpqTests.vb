@@ -34,6 +34,9 @@ Public Class MpqTests
         MakeMpq(Mpq, "World\Thing\A.m2", Model, "DBFilesClient\B.dbc", "table")
         Assert.Equal(Model, ReadMpq(Mpq, "World\Thing\A.m2"))
         Assert.Equal(Ascii("table"), ReadMpq(Mpq, "DBFilesClient\B.dbc"))
+        Dim Out As String = Path.Combine(GlobalPath, "Out", "x")
+        Assert.False(StormMain.MPQExtractFile(Path.Combine(GlobalPath, "Out", "none.mpq"), "DBFilesClient\B.dbc", Out))
+        Assert.False(StormMain.MPQExtractFile(Mpq, "DBFilesClient\None.dbc", Out))
         StormMain.TagMpq(Mpq)
         Assert.Equal(File.ReadAllBytes(Path.Combine(GlobalPath, "Data", "Ads", "MES.txt")), ReadMpq(Mpq, "(MES)"))
     End Sub
