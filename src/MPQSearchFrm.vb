@@ -10,9 +10,9 @@ Public Class MPQSearchFrm
    Private Sub OpenBt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenBt.Click
       If CDClass1.OpenFile(TextBox1, "mpq") = True Then
          'Code needed to extract the file
-         StormMain.MPQExtractFile(TextBox1.Text, "(listfile)", GlobalFunctions.GlobalPath & "\Data\Search\ListFile.txt")
-         ' This is set only after a file was chosen and its list file extraction was called.
-         MPQOpened = True
+         ' Set only when the list file was extracted, so a file that is no archive turns the search
+         ' off instead of searching the last archive's names.
+         MPQOpened = StormMain.MPQExtractFile(TextBox1.Text, "(listfile)", GlobalFunctions.GlobalPath & "\Data\Search\ListFile.txt")
       End If
    End Sub
 
