@@ -691,7 +691,7 @@ Public Class M2Class
     ''' Mirrors GetBones field for field, including the four-byte shift when BCFile is set. Changing
     ''' an offset in one requires the same change in the other.
     ''' </summary>
-    Private Sub SetBones(ByVal SaveAnimations As Boolean, ByVal LoadAnimationData As Boolean)
+    Private Sub SetBones(ByVal SaveAnimations As Boolean, ByVal SaveAnimationData As Boolean)
 
 
         Dim StartPosition As Integer
@@ -714,7 +714,7 @@ Public Class M2Class
             bStream.Position = (ELoc + 0)
             Dim tInt As Int32
             Dim tFloat As Single
-            Dim tUI16 As Int16
+            Dim tInt16 As Int16
             tInt = M2File.Bones(i).Index.Value
             bWriter.Write(tInt)
 
@@ -723,12 +723,12 @@ Public Class M2Class
             bWriter.Write(tInt)
 
             bStream.Position = (ELoc + 8)
-            tUI16 = M2File.Bones(i).ParentBoneID.Value
-            bWriter.Write(tUI16)
+            tInt16 = M2File.Bones(i).ParentBoneID.Value
+            bWriter.Write(tInt16)
 
             bStream.Position = (ELoc + 10)
-            tUI16 = M2File.Bones(i).Geoid.Value
-            bWriter.Write(tUI16)
+            tInt16 = M2File.Bones(i).Geoid.Value
+            bWriter.Write(tInt16)
 
             If BCFile = True Then
                 bStream.Position = (ELoc + 12)
@@ -742,14 +742,14 @@ Public Class M2Class
             ' written here are the structure's defaults, not the file's data.
             If SaveAnimations Then
                 bStream.Position = (ELoc + 12)
-                SetAnimationData(M2File.Bones(i).AnimationBlock1, LoadAnimationData)
+                SetAnimationData(M2File.Bones(i).AnimationBlock1, SaveAnimationData)
 
                 bStream.Position = (ELoc + 40)
-                SetAnimationData(M2File.Bones(i).AnimationBlock2, LoadAnimationData)
+                SetAnimationData(M2File.Bones(i).AnimationBlock2, SaveAnimationData)
 
 
                 bStream.Position = (ELoc + 68)
-                SetAnimationData(M2File.Bones(i).AnimationBlock3, LoadAnimationData)
+                SetAnimationData(M2File.Bones(i).AnimationBlock3, SaveAnimationData)
             End If
 
             bStream.Position = (ELoc + 96)
@@ -1292,7 +1292,6 @@ Public Class M2Class
 
         For i = 0 To M2File.Header.nAnimations.Value - 1
             ELoc = StartPosition + (ELength * i)
-            bStream.Position = ELoc
             bStream.Position = (ELoc + 0)
             Dim tUint As UInt32
             Dim tInt As Int16
@@ -1432,32 +1431,32 @@ Public Class M2Class
 
     ''' <summary>
     ''' Writes the 28-byte header at the current position, in the same order GetAnimationData reads
-    ''' it. With LoadAnimationData set, the value data is written back at oValue. The number of rows
+    ''' it. With SaveAnimationData set, the value data is written back at oValue. The number of rows
     ''' and floats per row comes from the bounds of ValueData, not from nValue. So the array must
     ''' still have the shape GetAnimationData gave it, and it must have been loaded, or UBound
     ''' throws.
     ''' </summary>
-    Private Sub SetAnimationData(ByVal tAnimationData As AnimationBlock, ByVal LoadAnimationData As Boolean)
+    Private Sub SetAnimationData(ByVal tAnimationData As AnimationBlock, ByVal SaveAnimationData As Boolean)
         Dim tInt16 As Int16
-        Dim tInt32 As UInt32
+        Dim tUInt32 As UInt32
         tInt16 = tAnimationData.InterpolationType.Value
         bWriter.Write(tInt16)
         tInt16 = tAnimationData.GlobalSequenceID.Value
         bWriter.Write(tInt16)
-        tInt32 = tAnimationData.nInt.Value
-        bWriter.Write(tInt32)
-        tInt32 = tAnimationData.oInt.Value
-        bWriter.Write(tInt32)
+        tUInt32 = tAnimationData.nInt.Value
+        bWriter.Write(tUInt32)
+        tUInt32 = tAnimationData.oInt.Value
+        bWriter.Write(tUInt32)
 
-        tInt32 = tAnimationData.nTimestamp.Value
-        bWriter.Write(tInt32)
-        tInt32 = tAnimationData.oTimestamp.Value
-        bWriter.Write(tInt32)
-        tInt32 = tAnimationData.nValue.Value
-        bWriter.Write(tInt32)
-        tInt32 = tAnimationData.oValue.Value
-        bWriter.Write(tInt32)
-        If LoadAnimationData Then
+        tUInt32 = tAnimationData.nTimestamp.Value
+        bWriter.Write(tUInt32)
+        tUInt32 = tAnimationData.oTimestamp.Value
+        bWriter.Write(tUInt32)
+        tUInt32 = tAnimationData.nValue.Value
+        bWriter.Write(tUInt32)
+        tUInt32 = tAnimationData.oValue.Value
+        bWriter.Write(tUInt32)
+        If SaveAnimationData Then
             Dim CPos As Integer
 
             CPos = bStream.Position
@@ -1523,8 +1522,6 @@ Public Class M2Class
         For i As Integer = 0 To M2File.Header.nViews.Value - 1
             ELoc = StartPosition + (ELength * i)
 
-            bStream.Position = ELoc
-
             bStream.Position = (ELoc + 0)
             M2File.Views(i).nIndex.Offset = bStream.Position
             M2File.Views(i).nIndex.Value = bReader.ReadUInt32
@@ -1588,10 +1585,8 @@ Public Class M2Class
     ''' </summary>
     Private Sub SetViews()
         Dim StartPosition As Integer
-        Dim ELength As Integer
         StartPosition = M2File.Header.ofsViews.Value
         bStream.Position = StartPosition
-        ELength = 44
 
         For i = 0 To M2File.Header.nViews.Value - 1
             Dim tUbound As Integer
