@@ -5,45 +5,44 @@ Module SBClass1
     Public MapData(,) As String
     Public LightInt(,) As String
     Public LightPar(,) As String
-    Public PlaceHolder() As String
+    Public MapNames() As String
     Public GlobalAdd As Integer
     ''' <summary>
-    ''' MyMath2 is the inverse; 36 * 533.3333 is about 19200, so MyMath1(19200) is about 1 and
-    ''' MyMath2(1) is about 19200.
+    ''' FromBlocks is the inverse; 36 * 533.3333 is about 19200, so ToBlocks(19200) is about 1 and
+    ''' FromBlocks(1) is about 19200.
     ''' </summary>
-    Public Function MyMath1(ByVal InInt As Single) As Single
+    Public Function ToBlocks(ByVal tValue As Single) As Single
         Dim Multi As Single = 533.3333F
-        Return InInt / 36 / Multi
+        Return tValue / 36 / Multi
     End Function
-    Public Function MyMath2(ByVal InInt As Single) As Single
+    Public Function FromBlocks(ByVal tValue As Single) As Single
         Dim Multi As Single = 533.3333F
-        Return InInt * Multi * 36
+        Return tValue * Multi * 36
     End Function
     ''' <summary>
     ''' map.dbc is read from the Data\DBC folder beside the program and a missing copy is always
     ''' fatal; the three light tables come from MainPath and use the caller's isFatal.
     ''' </summary>
     Public Function StartUp(ByVal MainPath As String, ByVal MyList As TreeView, ByVal isFatal As Boolean) As Boolean
-        Dim myTemp As Boolean = True
         Dim ContentFolder As String = Path.GetDirectoryName(Application.ExecutablePath) & "\Data\DBC\"
         ' Loading stops at the first missing file, and the result is True either way. Tables
         ' loaded before that point keep their new contents.
-        If CheckForMissingFile(ContentFolder & "Map.dbc", True) = False Then Return myTemp
+        If CheckForMissingFile(ContentFolder & "Map.dbc", True) = False Then Return True
         ' The map table goes first because FixArrays and LoadName need MapData to turn map ids
         ' into names.
         Populate(ContentFolder & "Map.dbc", "map")
         Dim LightDBC As String = GlobalFunctions.CapIt(MainPath)
 
-        If CheckForMissingFile(LightDBC & "Light.dbc", isFatal) = False Then Return myTemp
+        If CheckForMissingFile(LightDBC & "Light.dbc", isFatal) = False Then Return True
         Populate(LightDBC & "Light.dbc", "light")
-        If CheckForMissingFile(LightDBC & "LightIntBand.dbc", isFatal) = False Then Return myTemp
+        If CheckForMissingFile(LightDBC & "LightIntBand.dbc", isFatal) = False Then Return True
         Populate(LightDBC & "LightIntBand.dbc", "lightint")
-        If CheckForMissingFile(LightDBC & "LightParams.dbc", isFatal) = False Then Return myTemp
+        If CheckForMissingFile(LightDBC & "LightParams.dbc", isFatal) = False Then Return True
         Populate(LightDBC & "LightParams.dbc", "lightpar")
         ' This runs only after all four tables are loaded.
         FixArrays()
         LoadName(MyList)
-        Return myTemp
+        Return True
     End Function
 
     ''' <summary>
@@ -54,11 +53,11 @@ Module SBClass1
         Dim I As Integer
         Dim MyMax As Integer = 0
         For I = 1 To UBound(MapData)
-            If CDbl(MapData(I, 1)) > MyMax Then MyMax = MapData(I, 1)
+            If MapData(I, 1) > MyMax Then MyMax = MapData(I, 1)
         Next
-        ReDim PlaceHolder(MyMax)
+        ReDim MapNames(MyMax)
         For I = 1 To UBound(MapData)
-            PlaceHolder(MapData(I, 1)) = MapData(I, 2)
+            MapNames(MapData(I, 1)) = MapData(I, 2)
         Next
     End Sub
 
@@ -73,8 +72,8 @@ Module SBClass1
         Dim tName As String
         Dim tID As Integer
         For I = 1 To UBound(LightData)
-            ' A map id above the largest id in MapData falls outside PlaceHolder.
-            tName = PlaceHolder(LightData(I, 2))
+            ' A map id above the largest id in MapData falls outside MapNames.
+            tName = MapNames(LightData(I, 2))
             tID = LightData(I, 6)
             If AlreadyThere(tName, MyList) = True Then
                 ' FindIt is only reached after AlreadyThere has found a match, so it returns
@@ -112,8 +111,8 @@ Module SBClass1
         Dim fs As New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite) 'file stream
         Dim myRead As New BinaryReader(fs) 'read binary
         Dim myWrite As New BinaryWriter(fs) 'write binary
-        Dim myTempS As Integer
-        Dim myTempI As Integer
+        Dim StrPtr As Integer
+        Dim RowSize As Integer
         Dim I, J, K As Integer
         Dim L As Long
         K = 0
@@ -131,8 +130,8 @@ Module SBClass1
             ReDim LightPar(myNumberOfEntries, 4)
         End If
         fs.Position = 12
-        myTempI = myRead.ReadInt32 'length of each line
-        myDataOffset = (myTempI * myNumberOfEntries) + 20
+        RowSize = myRead.ReadInt32 'length of each line
+        myDataOffset = (RowSize * myNumberOfEntries) + 20
         L = 20
         If dbcType = "light" Then
             For I = 1 To myNumberOfEntries
@@ -149,16 +148,16 @@ Module SBClass1
                 LightData(I, 8) = myRead.ReadSingle 'unknown value
                 ' GlobalAdd shifts every displayed SkyBox ID.
                 LightData(I, 6) = myRead.ReadInt32 + GlobalAdd 'unknown value
-                L += myTempI
+                L += RowSize
             Next
         ElseIf dbcType = "map" Then
             For I = 1 To myNumberOfEntries
                 fs.Position = L
                 MapData(I, 1) = myRead.ReadInt32 'unknown value
-                myTempS = myRead.ReadInt32 ' offset value
+                StrPtr = myRead.ReadInt32 ' offset value
                 ' String offsets count from the start of the string block.
-                MapData(I, 2) = GetString(fs, myDataOffset + myTempS) 'map name
-                L += myTempI
+                MapData(I, 2) = GetString(fs, myDataOffset + StrPtr) 'map name
+                L += RowSize
             Next
         ElseIf dbcType = "lightint" Then
             For I = 1 To myNumberOfEntries
@@ -170,7 +169,7 @@ Module SBClass1
                 For J = 3 To 34
                     LightInt(I, J) = myRead.ReadUInt32 'unknown value
                 Next
-                L += myTempI
+                L += RowSize
             Next
         ElseIf dbcType = "lightpar" Then
             For I = 1 To myNumberOfEntries
@@ -184,7 +183,7 @@ Module SBClass1
                 LightPar(I, 3) = myRead.ReadSingle 'unknown value
                 K = myRead.ReadInt32 'unknown value
                 LightPar(I, 4) = myRead.ReadSingle 'unknown value
-                L += myTempI
+                L += RowSize
             Next
         End If
         fs.Close()

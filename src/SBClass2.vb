@@ -74,12 +74,12 @@ Module SBClass2
     ''' </summary>
     Public Function DecToRGB(ByVal tVal As ULong, ByVal tA As TextBox) As Color
         Dim tHex As String = Right("00000000" & Hex(tVal), 8)
-        Dim tR As String = Val("&h" & Left(Right(tHex, 8), 2))
-        tA.Text = tR
-        Dim tB As String = Val("&h" & Left(Right(tHex, 6), 2))
-        Dim tG As String = Val("&h" & Left(Right(tHex, 4), 2))
-        Dim tA2 As String = Val("&h" & Left(Right(tHex, 2), 2))
-        Return Color.FromArgb(255, tB, tG, tA2)
+        Dim tAlpha As String = Val("&h" & Left(Right(tHex, 8), 2))
+        tA.Text = tAlpha
+        Dim tRed As String = Val("&h" & Left(Right(tHex, 6), 2))
+        Dim tGreen As String = Val("&h" & Left(Right(tHex, 4), 2))
+        Dim tBlue As String = Val("&h" & Left(Right(tHex, 2), 2))
+        Return Color.FromArgb(255, tRed, tGreen, tBlue)
     End Function
 
     ''' <summary>

@@ -1,6 +1,3 @@
-Imports MTV3D65
-Imports System, System.Collections, System.ComponentModel, System.Drawing
-Imports System.Data.SqlClient
 Imports System.IO
 
 Module SBClass3
@@ -9,19 +6,19 @@ Module SBClass3
     ''' </summary>
     Public Sub IntSave(ByVal tPath As String, ByVal NewFolderName As String)
         tPath = CapIt(tPath)
-        If Len(NewFolderName) > 0 Then CreateNewFolder((tPath), NewFolderName)
+        If Len(NewFolderName) > 0 Then CreateNewFolder(tPath, NewFolderName)
 
         ' SAVE THE DBC EXPORTS
-        tPath = CapIt((tPath + NewFolderName))
+        tPath = CapIt(tPath + NewFolderName)
 
         MoveSave(tPath, "Light.dbc")
-        SAVEDATA((tPath + "Light.dbc"), "light")
+        SAVEDATA(tPath + "Light.dbc", "light")
 
         MoveSave(tPath, "LightIntBand.dbc")
-        SAVEDATA((tPath + "LightIntBand.dbc"), "lightint")
+        SAVEDATA(tPath + "LightIntBand.dbc", "lightint")
 
         MoveSave(tPath, "LightParams.dbc")
-        SAVEDATA((tPath + "LightParams.dbc"), "lightpar")
+        SAVEDATA(tPath + "LightParams.dbc", "lightpar")
     End Sub
     Public Sub MoveSave(ByVal tPath As String, ByVal tFile As String)
         Dim RelativeLoc As String
@@ -30,7 +27,7 @@ Module SBClass3
         WorkingDir = Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) + "\"
 
         ' Copy the files if they aren't already there
-        If Not File.Exists(tPath + tFile) Then File.Copy((CapIt(WorkingDir) + CapIt(RelativeLoc) + tFile), (tPath + tFile))
+        If Not File.Exists(tPath + tFile) Then File.Copy(CapIt(WorkingDir) + CapIt(RelativeLoc) + tFile, tPath + tFile)
     End Sub
     Public Sub SAVEDATA(ByVal tFile As String, ByVal dbcType As String)
         Dim PTR As Integer
@@ -41,7 +38,7 @@ Module SBClass3
         Dim fs As FileStream
         ' FileMode.Open throws if the file is missing, so MoveSave must run first. The file is
         ' edited in place, and BinaryReader and BinaryWriter always use little-endian.
-        fs = New FileStream((tFile), FileMode.Open, FileAccess.ReadWrite)
+        fs = New FileStream(tFile, FileMode.Open, FileAccess.ReadWrite)
         LReader = New BinaryReader(fs)
         Dim LWriter As BinaryWriter
         LWriter = New BinaryWriter(fs)
@@ -115,11 +112,11 @@ Module SBClass3
                         ' Begin At the start of the row
                         fs.Position = RowStart
                         ' Read the ID number
-                        MapData(i, 1) = CStr(LReader.ReadInt32())
+                        MapData(i, 1) = LReader.ReadInt32()
                         ' Continue with the string pointer
                         StrPtr = LReader.ReadInt32()
                         ' Read in the string
-                        MapData(i, 2) = GetString(fs, CInt(StrStart + StrPtr))
+                        MapData(i, 2) = GetString(fs, StrStart + StrPtr)
                         ' Increment the start of the row
                         RowStart = RowStart + RowSize
                     Next
@@ -138,7 +135,7 @@ Module SBClass3
                         ' written as 0, but an empty string still reaches UInteger.Parse and
                         ' throws.
                         For j = 3 To 34
-                            If (LightInt(i, j)) Is Nothing Then
+                            If LightInt(i, j) Is Nothing Then
                                 tFlag = 0
                             Else
                                 tFlag = UInteger.Parse(LightInt(i, j))

@@ -1,6 +1,3 @@
-Imports MTV3D65
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' ShowMap sets the tile bounds, TileSize and SafeImage that ShowSpot reads, so ShowMap must
 ''' succeed first.
@@ -59,7 +56,7 @@ Module SBPreview
         Dim Loc As New Point(0, 0)
         TileSize = 10
         ' Any errors in image generation prevention
-        Dim PlaceHolder As Graphics
+        Dim MapGraphics As Graphics
         ' Min starts at 64 and Max at 0, so the first tile found sets both bounds.
         MinX = 64
         MaxX = 0
@@ -84,8 +81,8 @@ Module SBPreview
         Dim W As Integer = (MaxX - MinX + 1) * TileSize
         Dim H As Integer = (MaxY - MinY + 1) * TileSize
         Dim myBitMap As New Bitmap(W, H)
-        PlaceHolder = Graphics.FromImage(myBitMap)
-        PlaceHolder.Clear(MyPicture.BackColor)
+        MapGraphics = Graphics.FromImage(myBitMap)
+        MapGraphics.Clear(MyPicture.BackColor)
 
         MyPicture.Width = W
 
@@ -101,7 +98,7 @@ Module SBPreview
                     System.Windows.Forms.Application.DoEvents()
                     Using Tile As IO.FileStream = IO.File.OpenRead(FileName)
                         jPic = Image.FromStream(Tile)
-                        PlaceHolder.DrawImage(jPic, Loc.X, Loc.Y, TileSize, TileSize)
+                        MapGraphics.DrawImage(jPic, Loc.X, Loc.Y, TileSize, TileSize)
                         jPic.Dispose()
                     End Using
                 End If
@@ -114,7 +111,7 @@ Module SBPreview
             Loc.Y += TileSize
 
         Next
-        PlaceHolder.Dispose()
+        MapGraphics.Dispose()
 
         SafeImage = myBitMap
         MyPicture.Image = myBitMap

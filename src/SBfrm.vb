@@ -7,7 +7,7 @@ Public Class SBfrm
     Public TotalChanges As Integer
     Public StartWidth As Integer
     Private Sub StartFromScratch()
-        Dim Stuff As Integer
+        Dim tMinute As Integer
         'Reset Every thing
         CurrentMap = ""
         IsThereMaps = False
@@ -16,22 +16,22 @@ Public Class SBfrm
         LightIntTree.Nodes.Clear()
         BoxA2.Items.Clear()
         ' Fills the minute lists with "00" to "59": 7 becomes "007" and Right keeps "07".
-        Stuff = 0
-        Do Until Stuff = 60
-            BoxA2.Items.Add(Strings.Right("00" & Stuff.ToString, 2))
-            Stuff = Stuff + 1
+        tMinute = 0
+        Do Until tMinute = 60
+            BoxA2.Items.Add(Strings.Right("00" & tMinute.ToString, 2))
+            tMinute = tMinute + 1
         Loop
         BoxB2.Items.Clear()
-        Stuff = 0
-        Do Until Stuff = 60
-            BoxB2.Items.Add(Strings.Right("00" & Stuff.ToString, 2))
-            Stuff = Stuff + 1
+        tMinute = 0
+        Do Until tMinute = 60
+            BoxB2.Items.Add(Strings.Right("00" & tMinute.ToString, 2))
+            tMinute = tMinute + 1
         Loop
-        ' StartWidth must already be set, or the form would shrink to 0 width. Form1_Load sets it
+        ' StartWidth must already be set, or the form would shrink to 0 width. SBfrm_Load sets it
         ' just before the first call.
         Me.Width = StartWidth
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SBfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         localize()
         If IsSecretVersion Then
             GroupBox1.Visible = True
@@ -84,15 +84,15 @@ Public Class SBfrm
         Dim CurrentMapObject As String
         Dim CurrentTilePath As String
         Dim MapPath As String
-        Dim MapOffsetX As UInteger
-        Dim MapOffsetY As UInteger
+        Dim OuterRadius As UInteger
+        Dim InnerRadius As UInteger
         If Len(MainTree.SelectedNode.Tag) > 0 Then
             'Lets FIgure out the Map and Paths
             MapPath = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Data\Maps\"
             Dim Idx As Integer 'Basic Index Pointer
             Idx = Integer.Parse(MainTree.SelectedNode.Tag)
-            ' Column 2 is the map id. PlaceHolder turns it into the folder name under Data\Maps.
-            CurrentMapObject = PlaceHolder(LightData(Idx, 2))
+            ' Column 2 is the map id. MapNames turns it into the folder name under Data\Maps.
+            CurrentMapObject = MapNames(LightData(Idx, 2))
             CurrentTilePath = MapPath & CurrentMapObject & "\"
             ' The map is loaded again only when the folder changes. Double clicks on zones of the
             ' same map reuse the picture in MyBox.
@@ -109,9 +109,9 @@ Public Class SBfrm
                 Me.Width = MyBox.Left + MyBox.Width + 15
                 ' Rounds into UInteger, so a negative value in column 7 or 8 throws
                 ' OverflowException.
-                MapOffsetY = Round(Single.Parse(LightData(Idx, 7)), 0)
-                MapOffsetX = Round(Single.Parse(LightData(Idx, 8)), 0)
-                ShowSpot(Single.Parse(LightData(Idx, 3)), Single.Parse(LightData(Idx, 5)), MyBox, MapOffsetY, MapOffsetX)
+                InnerRadius = Round(Single.Parse(LightData(Idx, 7)), 0)
+                OuterRadius = Round(Single.Parse(LightData(Idx, 8)), 0)
+                ShowSpot(Single.Parse(LightData(Idx, 3)), Single.Parse(LightData(Idx, 5)), MyBox, InnerRadius, OuterRadius)
             End If
         End If
     End Sub
@@ -132,25 +132,25 @@ Public Class SBfrm
             ' SaveBT_Click multiplies by 36 again.
             TextBox3.Text = RealVal(Single.Parse(LightData(LightDataINdex, 3) / 36))
             TextBox4.Text = RealVal(Single.Parse(LightData(LightDataINdex, 5) / 36))
-            InnTxt.Text = MyMath1(Single.Parse(LightData(LightDataINdex, 7)))
-            OutTxt.Text = MyMath1(Single.Parse(LightData(LightDataINdex, 8)))
+            InnTxt.Text = ToBlocks(Single.Parse(LightData(LightDataINdex, 7)))
+            OutTxt.Text = ToBlocks(Single.Parse(LightData(LightDataINdex, 8)))
 
-            Dim NumberExp As Integer
+            Dim ParIndex As Integer
             'Alpha 1
-            NumberExp = Integer.Parse(LightData(LightDataINdex, 6)) - GlobalAdd
+            ParIndex = Integer.Parse(LightData(LightDataINdex, 6)) - GlobalAdd
             ' LightPar keeps the alphas as fractions, shown here as percent. For example 0.5
             ' becomes 50, which fits the 0 to 100 range of the bars.
-            Alpha1 = CType(LightPar(NumberExp, 2).ToString * 100, Single)
+            Alpha1 = CType(LightPar(ParIndex, 2).ToString * 100, Single)
             Alpha1Bar.Value = Alpha1
             Alpha1Lbl.Text = Alpha1Bar.Value & "%"
 
             'Alpha 2
-            Alpha2 = CType(LightPar(NumberExp, 3).ToString * 100, Single)
+            Alpha2 = CType(LightPar(ParIndex, 3).ToString * 100, Single)
             Alpha2Bar.Value = Alpha2
             Alpha2Lbl.Text = Alpha2Bar.Value & "%"
 
             'Alpha 3
-            Alpha3 = CType(LightPar(NumberExp, 4).ToString * 100, Single)
+            Alpha3 = CType(LightPar(ParIndex, 4).ToString * 100, Single)
             Alpha3Bar.Value = Alpha3
             Alpha3Lbl.Text = Alpha3Bar.Value & "%"
 
@@ -158,34 +158,34 @@ Public Class SBfrm
             PopulateLightInt(Integer.Parse(LightData(LightDataINdex, 6)), LightIntTree)
             ' Selects the second top node, so PopulateLightInt must build at least two nodes.
             LightIntTree.SelectedNode = LightIntTree.Nodes(1)
-            Dim MyX, MyX2, MyY, MyY2, MyID As String
+            Dim MyX, MyZ, MyY, MyY2, MyID As String
             MyX = RealVal(Single.Parse(LightData(LightDataINdex, 3) / 36)).ToString
-            MyX2 = CType(200, Integer).ToString
+            MyZ = "200"
             MyY = RealVal(Single.Parse(LightData(LightDataINdex, 5) / 36)).ToString
             MyID = LightData(LightDataINdex, 2)
             ' Builds ".worldport <map> <Y> <X> 200": Y comes before X, and the last value is
             ' always 200.
-            WorldPortTXT.Text = ".worldport " & MyID & " " & MyY & " " & MyX & " " & MyX2
+            WorldPortTXT.Text = ".worldport " & MyID & " " & MyY & " " & MyX & " " & MyZ
 
             DisplayPrivateCLick()
 
         End If
     End Sub
     Private Sub LightIntTree_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles LightIntTree.AfterSelect
-        Dim RGBStuff As UInteger
+        Dim ColorValue As UInteger
         Dim MyRay() As String
         If InStr(LightIntTree.SelectedNode.Tag, "#") Then
             MyRay = Split(LightIntTree.SelectedNode.Tag, "#")
-            Dim IndexNum1 As Integer
-            Dim IndexNum2 As Integer
+            Dim RowIndex As Integer
+            Dim SlotIndex As Integer
             ' A LightIntTree tag of the form "row#slot" is a colour entry. The colour sits in
             ' column 20 + slot and the time in column 3 + slot. Tags without "#" are group nodes
             ' and change nothing.
-            IndexNum1 = ULong.Parse(MyRay(0))
-            IndexNum2 = ULong.Parse(MyRay(1))
-            RGBStuff = LightInt(IndexNum1, 20 + IndexNum2)
-            ColorDisp.BackColor = DecToRGB(RGBStuff, AText1)
-            ConvertToTime(LightInt(IndexNum1, 3 + IndexNum2), BoxA1, BoxA2, BoxA3)
+            RowIndex = ULong.Parse(MyRay(0))
+            SlotIndex = ULong.Parse(MyRay(1))
+            ColorValue = LightInt(RowIndex, 20 + SlotIndex)
+            ColorDisp.BackColor = DecToRGB(ColorValue, AText1)
+            ConvertToTime(LightInt(RowIndex, 3 + SlotIndex), BoxA1, BoxA2, BoxA3)
         End If
     End Sub
 
@@ -198,8 +198,8 @@ Public Class SBfrm
         LightData(LightDataINdex, 3) = RealVal(TextBox3.Text) * 36
         LightData(LightDataINdex, 5) = RealVal(TextBox4.Text) * 36
         LightData(LightDataINdex, 6) = IDText.Text
-        LightData(LightDataINdex, 7) = MyMath2(Single.Parse(InnTxt.Text))
-        LightData(LightDataINdex, 8) = MyMath2(Single.Parse(OutTxt.Text))
+        LightData(LightDataINdex, 7) = FromBlocks(Single.Parse(InnTxt.Text))
+        LightData(LightDataINdex, 8) = FromBlocks(Single.Parse(OutTxt.Text))
         ' LoadName rebuilds the tree, so the saved tag is needed to select the same zone again.
         LoadName(MainTree)
         ' Repopulates using the ID just typed, so the colour list follows a changed ID at once.
@@ -236,18 +236,16 @@ Public Class SBfrm
         If LightIntTree.Nodes.Count = 0 Then Exit Function
         Dim MyRay() As String
         Dim MyTag As String
-        Dim MyTag2 As String
-        Dim MyIndex As Integer
-        Dim MyIndex2 As Integer
+        Dim RowIndex As Integer
+        Dim SlotIndex As Integer
         MyTag = TagText
-        MyTag2 = MyTag
         If InStr(MyTag, "#") Then
             MyRay = Split(MyTag, "#")
-            MyIndex = Integer.Parse(MyRay(0))
-            MyIndex2 = Integer.Parse(MyRay(1))
+            RowIndex = Integer.Parse(MyRay(0))
+            SlotIndex = Integer.Parse(MyRay(1))
             ' Column 2 of LightInt holds the entry count of the group, so 1 means this is its last
             ' entry. Only this branch returns True.
-            If LightInt(MyIndex, 2) = 1 Then
+            If LightInt(RowIndex, 2) = 1 Then
                 DeleteItSub = True
                 If Prompt Then
                     DeleteChosen = MsgBox("You are about to Delete the last Entry in this Group if you do this bad things could or could not result are you sure you wish to go on?", MsgBoxStyle.YesNo)
@@ -262,20 +260,18 @@ Public Class SBfrm
                 End If
 
                 If DeleteChosen = MsgBoxResult.Yes Then
-                    DeleteColor(MyIndex, MyIndex2)
+                    DeleteColor(RowIndex, SlotIndex)
                     PopulateLightInt(Integer.Parse(IDText.Text), LightIntTree)
                     TotalChanges = TotalChanges + 1
                 End If
 
             Else
-                DeleteColor(MyIndex, MyIndex2)
+                DeleteColor(RowIndex, SlotIndex)
                 PopulateLightInt(Integer.Parse(IDText.Text), LightIntTree)
                 ' When the deleted pair was the band's last, its slot is gone and the one before it
                 ' is selected.
-                If Not SelectByTag(MyTag2, LightIntTree.Nodes, LightIntTree) Then
-                    Dim Tag3 As String
-                    Tag3 = MyIndex.ToString() & "#" & (MyIndex2 - 1).ToString
-                    SelectByTag(Tag3, LightIntTree.Nodes, LightIntTree)
+                If Not SelectByTag(MyTag, LightIntTree.Nodes, LightIntTree) Then
+                    SelectByTag(RowIndex.ToString() & "#" & (SlotIndex - 1).ToString, LightIntTree.Nodes, LightIntTree)
                 End If
                 TotalChanges = TotalChanges + 1
                 Stats("Deleted")
@@ -285,7 +281,7 @@ Public Class SBfrm
         End If
     End Function
     
-    Private Sub ColorDisp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorDisp2.Click
+    Private Sub ColorDisp2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorDisp2.Click
         COLORD.Color = ColorDisp2.BackColor
         If COLORD.ShowDialog = DialogResult.OK Then
             ColorDisp2.BackColor = COLORD.Color
@@ -296,7 +292,7 @@ Public Class SBfrm
         Dim MyTag As String
         Dim MyTag2 As String
         Dim MyRay() As String
-        Dim RateStuff As UInteger
+        Dim NewColor As UInteger
         If LightIntTree.Nodes.Count = 0 Then Exit Sub
         MyTag = LightIntTree.SelectedNode.Tag
         MyTag2 = MyTag
@@ -305,11 +301,11 @@ Public Class SBfrm
         ' an entry tag.
         If Not InStr(MyTag, "#") Then MyTag = MyTag & "#0"
         MyRay = Split(MyTag, "#")
-        RateStuff = GetIntOfBox(Integer.Parse(AText2.Text), ColorDisp2)
+        NewColor = GetIntOfBox(Integer.Parse(AText2.Text), ColorDisp2)
 
         Dim TimeNum As UInteger
         TimeNum = ConvertFromTime(BoxB1, BoxB2, BoxB3)
-        If AddColor(UInteger.Parse(MyRay(0)), TimeNum, RateStuff) = False Then
+        If AddColor(UInteger.Parse(MyRay(0)), TimeNum, NewColor) = False Then
             ThrowError(LangClass1.GetLangValue("GeneralMess16"), False, NullEX)
         Else
             PopulateLightInt(Integer.Parse(IDText.Text), LightIntTree)
@@ -324,7 +320,7 @@ Public Class SBfrm
     ''' Picking a colour for the current selection writes it into LightInt right away, with no
     ''' separate Save click.
     ''' </summary>
-    Private Sub ColorDisp_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorDisp.Click
+    Private Sub ColorDisp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorDisp.Click
         COLORD.Color = ColorDisp.BackColor
         If COLORD.ShowDialog = DialogResult.OK Then
             ColorDisp.BackColor = COLORD.Color
@@ -333,7 +329,7 @@ Public Class SBfrm
     End Sub
     Public Sub SaveColorClick()
         Dim MyTag, MyTag2(), MyTime As String
-        Dim RGBStuff As UInteger
+        Dim ColorValue As UInteger
         Dim ItemID As Integer
         Dim TimeID As Integer
         Dim MyrayI() As String
@@ -348,8 +344,8 @@ Public Class SBfrm
             LightInt(ItemID, 3 + TimeID) = ConvertFromTime(BoxA1, BoxA2, BoxA3)
 
             ' AText1 is parsed as UInteger, so an empty box or a lone "." throws here.
-            RGBStuff = GetIntOfBox(UInteger.Parse(AText1.Text), ColorDisp)
-            LightInt(ItemID, 20 + TimeID) = RGBStuff
+            ColorValue = GetIntOfBox(UInteger.Parse(AText1.Text), ColorDisp)
+            LightInt(ItemID, 20 + TimeID) = ColorValue
             PopulateLightInt(Integer.Parse(IDText.Text), LightIntTree)
             SelectByTag(MyTag, LightIntTree.Nodes, LightIntTree)
 
@@ -369,16 +365,15 @@ Public Class SBfrm
         If FB1.ShowDialog = Windows.Forms.DialogResult.OK Then SavePath.Text = FB1.SelectedPath
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReloadBT.Click
+    Private Sub ReloadBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReloadBT.Click
         Dim Answer As MsgBoxResult
         If TotalChanges = 0 Then
-            ' 6 is the value of MsgBoxResult.Yes. With no pending changes the reload goes ahead
-            ' without asking.
-            Answer = 6
+            ' With no pending changes the reload goes ahead without asking.
+            Answer = MsgBoxResult.Yes
         Else
             Answer = MsgBox(LangClass1.GetLangValue("GeneralMess26"), MsgBoxStyle.YesNo)
         End If
-        If Answer = 6 Then
+        If Answer = MsgBoxResult.Yes Then
             Stats(LangClass1.GetLangValue("Loading"))
             ' Clears trees, minute lists and map state before StartUp fills them again. Otherwise
             ' old nodes would stay mixed in.
@@ -448,11 +443,11 @@ Public Class SBfrm
         End If
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoxA3.SelectedIndexChanged
+    Private Sub BoxA3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoxA3.SelectedIndexChanged
 
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BoxA1.KeyPress
+    Private Sub BoxA1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BoxA1.KeyPress
         ' Typing is blocked, so the hour can only be one of the listed values.
         e.Handled = True
     End Sub
@@ -473,7 +468,7 @@ Public Class SBfrm
         Alpha3Lbl.Text = Alpha3Bar.Value & "%"
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Len(MainTree.SelectedNode.Tag) = 0 Then Exit Sub
         Dim LightDataINdex As Integer
         Dim ParDataIDEX As Integer
