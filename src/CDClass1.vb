@@ -5,20 +5,20 @@ Module CDClass1
     ''' Fills tTextBox and returns True only when the chosen file exists.
     ''' </summary>
     Public Function OpenFile(ByRef tTextBox As TextBox, ByVal tFileType As String) As Boolean
-        Dim MPR As New OpenFileDialog
-        MPR.Title = GetLangValue("FDTitle")
+        Dim tOpen As New OpenFileDialog
+        tOpen.Title = GetLangValue("FDTitle")
         ' The dialog opens in the folder of the current text.
-        If Len(tTextBox.Text) > 0 Then MPR.InitialDirectory = System.IO.Path.GetDirectoryName(tTextBox.Text)
-        MPR.Filter = GetLangValue("Files") & " (*." & tFileType & ")|*." & tFileType
-        MPR.FilterIndex = 2
+        If Len(tTextBox.Text) > 0 Then tOpen.InitialDirectory = System.IO.Path.GetDirectoryName(tTextBox.Text)
+        tOpen.Filter = GetLangValue("Files") & " (*." & tFileType & ")|*." & tFileType
+        tOpen.FilterIndex = 2
         ' The working directory is put back once the dialog closes.
-        MPR.RestoreDirectory = True
-        If MPR.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            If Not System.IO.File.Exists(MPR.FileName) Then
+        tOpen.RestoreDirectory = True
+        If tOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If Not System.IO.File.Exists(tOpen.FileName) Then
                 ThrowError(GetLangValue("NoFile"), False, NullEX)
                 Return False
             End If
-            tTextBox.Text = MPR.FileName
+            tTextBox.Text = tOpen.FileName
             Return True
         Else
         End If

@@ -70,8 +70,8 @@ Module GlobalFunctions
     ''' returns "-1", which also converts to -1.
     ''' </summary>
     Public Function GetCount() As Integer
-        Dim tmpVal As String = GetValue("Counter", True)
-        Dim HtmlVal As String = GetHtmlNoErrors(tmpVal.ToString)
+        Dim CounterUrl As String = GetValue("Counter", True)
+        Dim HtmlVal As String = GetHtmlNoErrors(CounterUrl)
         If IsNumeric(HtmlVal) Then
             Return CInt(HtmlVal)
         Else
@@ -96,9 +96,9 @@ Module GlobalFunctions
     ''' </summary>
     Public Sub ThreadTheCount()
         CurrentCount = 0
-        Dim Thread2 As New System.Threading.Thread(AddressOf CountToVar)
-        Thread2.IsBackground = True
-        Thread2.Start()
+        Dim CountThread As New System.Threading.Thread(AddressOf CountToVar)
+        CountThread.IsBackground = True
+        CountThread.Start()
     End Sub
 
     ''' <summary>
@@ -175,18 +175,18 @@ Module GlobalFunctions
     ''' </summary>
     Public Sub ThrowError(ByVal tError As String, ByVal IsFatal As Boolean, ByVal MyEx As Exception)
 
-        Dim CapItems As String = GlobalPath & "\Data\Debug\"
-        Dim TFILE As String = CapItems & "Errors.txt"
+        Dim DebugFolder As String = GlobalPath & "\Data\Debug\"
+        Dim TFILE As String = DebugFolder & "Errors.txt"
         Stats(LangClass1.GetLangValue("ERROR") & ": " & tError)
         MsgBox(tError, MsgBoxStyle.Critical, "ERROR")
-        Dim UMData As String
+        Dim LogEntry As String
         ' The Details line is written only when the exception carries a message.
         If Len(MyEx.Message) > 0 Then
-            UMData = Date.Now & vbCrLf & LangClass1.GetLangValue("ERROR") & ":" & tError & vbCrLf & "Details:" & MyEx.Message & vbCrLf & vbCrLf
+            LogEntry = Date.Now & vbCrLf & LangClass1.GetLangValue("ERROR") & ":" & tError & vbCrLf & "Details:" & MyEx.Message & vbCrLf & vbCrLf
         Else
-            UMData = Date.Now & vbCrLf & LangClass1.GetLangValue("ERROR") & ":" & tError & vbCrLf & vbCrLf
+            LogEntry = Date.Now & vbCrLf & LangClass1.GetLangValue("ERROR") & ":" & tError & vbCrLf & vbCrLf
         End If
-        WriteToFile2(UMData, TFILE)
+        WriteToFile2(LogEntry, TFILE)
         If IsFatal Then End
     End Sub
 
@@ -364,10 +364,10 @@ Module GlobalFunctions
     Public Sub SaveValues(ByVal rName As String, ByVal rValue As String, ByVal Main As Boolean)
         Dim doc As New XmlDocument()
         doc.XmlResolver = Nothing
-        Dim ReturnValue As Boolean
+        Dim Found As Boolean
 
-        Dim newTitle As String
-        Dim newAuthor As String
+        Dim EntryName As String
+        Dim EntryValue As String
         Dim currentChild As XmlNode
 
         Dim Location As String
@@ -382,7 +382,7 @@ Module GlobalFunctions
         If IO.File.Exists(Location) Then
             doc.Load(Location)
         Else
-            ReturnValue = False
+            Found = False
         End If
         ' prepare the XmlTextWriter for the new file
         Dim wrtr As New XmlTextWriter(Location, Nothing)
@@ -392,24 +392,24 @@ Module GlobalFunctions
         wrtr.WriteComment("Comments: CyleLix Settings")
 
         wrtr.WriteStartElement("MAIN")
-        ReturnValue = False
+        Found = False
         For Each currentChild In myList
-            newTitle = currentChild.Attributes.GetNamedItem("NAME").Value
-            newAuthor = currentChild.Attributes.GetNamedItem("VALUE").Value
+            EntryName = currentChild.Attributes.GetNamedItem("NAME").Value
+            EntryValue = currentChild.Attributes.GetNamedItem("VALUE").Value
             ' write the elements ...
 
             wrtr.WriteStartElement("DATA")
-            wrtr.WriteAttributeString("NAME", newTitle)
-            If StrComp(LCase(newTitle), LCase(rName)) = 0 Then
+            wrtr.WriteAttributeString("NAME", EntryName)
+            If StrComp(LCase(EntryName), LCase(rName)) = 0 Then
                 wrtr.WriteAttributeString("VALUE", rValue)
-                ReturnValue = True
+                Found = True
             Else
-                wrtr.WriteAttributeString("VALUE", newAuthor)
+                wrtr.WriteAttributeString("VALUE", EntryValue)
             End If
             wrtr.WriteEndElement()
         Next
 
-        If Not ReturnValue Then
+        If Not Found Then
             wrtr.WriteStartElement("DATA")
             wrtr.WriteAttributeString("NAME", rName)
             wrtr.WriteAttributeString("VALUE", rValue)
@@ -435,8 +435,8 @@ Module GlobalFunctions
 
         Dim doc As New XmlDocument()
         doc.XmlResolver = Nothing
-        Dim newTitle As String
-        Dim newAuthor As String
+        Dim EntryName As String
+        Dim EntryValue As String
 
         Dim currentChild As XmlNode
 
@@ -460,12 +460,12 @@ Module GlobalFunctions
 
         For Each currentChild In myList
 
-            newTitle = currentChild.Attributes.GetNamedItem("NAME").Value
-            newAuthor = currentChild.Attributes.GetNamedItem("VALUE").Value
+            EntryName = currentChild.Attributes.GetNamedItem("NAME").Value
+            EntryValue = currentChild.Attributes.GetNamedItem("VALUE").Value
 
-            If (StrComp(LCase(newTitle), LCase(rName)) = 0) Then
+            If (StrComp(LCase(EntryName), LCase(rName)) = 0) Then
                 bFound = True
-                GetValue = newAuthor
+                GetValue = EntryValue
             End If
 
         Next
@@ -484,14 +484,14 @@ Module GlobalFunctions
         Dim isBeta As Boolean = False
         Dim HasWhatsNew As Boolean = False
         Dim myArray() As String
-        Dim MyString As String = ""
+        Dim WhatsNew As String = ""
         CurrentVersion = CType(GetValue("Version", True), Integer)
         Dim MyUrl As String = GetValue("Url", True)
-        Dim MyVersion As Integer = 0
+        Dim HighestVersion As Integer = 0
         Try
             Application.DoEvents()
             Dim Request As HttpWebRequest
-            Dim TData As String
+            Dim DownloadUrl As String
             Dim TLine As String
 
             Request = WebRequest.Create(MyUrl)
@@ -501,7 +501,7 @@ Module GlobalFunctions
             Dim Reader As StreamReader
             Reader = New StreamReader(Response.GetResponseStream())
 
-            TData = Reader.ReadLine
+            DownloadUrl = Reader.ReadLine
 
             While Not Reader.EndOfStream
                 TLine = Reader.ReadLine
@@ -509,29 +509,29 @@ Module GlobalFunctions
                     myArray = Split(TLine, ":")
                     ' A line without a colon or with a non-numeric version throws and ends up in
                     ' the general catch.
-                    If Not Int32.Parse(myArray(0)) <= MyVersion Then
-                        MyVersion = Int32.Parse(myArray(0))
+                    If Not Int32.Parse(myArray(0)) <= HighestVersion Then
+                        HighestVersion = Int32.Parse(myArray(0))
                     End If
                     If Int32.Parse(myArray(0)) > CurrentVersion Then
                         HasWhatsNew = True
-                        MyString = MyString & myArray(1) & vbCrLf
+                        WhatsNew = WhatsNew & myArray(1) & vbCrLf
                     End If
                 End If
             End While
             Reader.Close()
 
             ' A local version above every listed one counts as a beta.
-            If CurrentVersion > MyVersion Then
+            If CurrentVersion > HighestVersion Then
                 isBeta = True
             End If
 
             If HasWhatsNew Then
                 Stats(LangClass1.GetLangValue("GeneralMess2"))
-                MyString = LangClass1.GetLangValue("GeneralMess3") & vbCrLf & MyString & vbCrLf & vbCrLf & LangClass1.GetLangValue("GeneralMess4")
-                Dim Result As Integer = MsgBox(MyString, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, LangClass1.GetLangValue("GeneralMess2"))
+                WhatsNew = LangClass1.GetLangValue("GeneralMess3") & vbCrLf & WhatsNew & vbCrLf & vbCrLf & LangClass1.GetLangValue("GeneralMess4")
+                Dim Result As Integer = MsgBox(WhatsNew, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, LangClass1.GetLangValue("GeneralMess2"))
                 ' Only an http or https first line is opened.
-                If Result = vbYes AndAlso (Left(LCase(TData), 7) = "http://" OrElse Left(LCase(TData), 8) = "https://") Then
-                    System.Diagnostics.Process.Start(TData)
+                If Result = vbYes AndAlso (Left(LCase(DownloadUrl), 7) = "http://" OrElse Left(LCase(DownloadUrl), 8) = "https://") Then
+                    System.Diagnostics.Process.Start(DownloadUrl)
                 End If
             Else
                 If isBeta Then

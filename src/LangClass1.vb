@@ -22,19 +22,19 @@ Module LangClass1
         Dim TmpString() As String
         Dim TmpLangData() As LangInfo
         Dim Data, Value As String
-        Dim CurrentLangFile As New XmlDocument
-        Dim CurrentLangFilePath As String
+        Dim TranslateFile As New XmlDocument
+        Dim TranslatePath As String
         Dim ParentNode As XmlNode
         Dim ChildNodes As XmlNodeList
         Dim i, c, cl As Integer
 
-        ChildNodes = CurrentLangFile.SelectNodes("/MAIN/DATA")
+        ChildNodes = TranslateFile.SelectNodes("/MAIN/DATA")
 
-        CurrentLangFilePath = GlobalPath & "\Data\lang\translate.xml"
-        CurrentLangFile.Load(CurrentLangFilePath)
+        TranslatePath = GlobalPath & "\Data\lang\translate.xml"
+        TranslateFile.Load(TranslatePath)
 
         Dim HasCustomLang As Boolean = False
-        With CurrentLangFile
+        With TranslateFile
             'Detail through things
             cl = 0
             c = 0
@@ -136,19 +136,19 @@ Module LangClass1
     ''' Rewrites translate.xml, copying every entry and changing only the VALUE of the "Current"
     ''' entry.
     ''' </summary>
-    Public Sub SetLang(ByVal SetLang As String)
+    Public Sub SetLang(ByVal NewLang As String)
         Dim Data, Value As String
         Dim DocLocation As String
-        Dim CurrentLangFile As New XmlDocument
+        Dim TranslateFile As New XmlDocument
         Dim ParentNode As XmlNode
         Dim ChildNodes As XmlNodeList
         Dim SetComplete As Boolean
 
-        ChildNodes = CurrentLangFile.SelectNodes("/MAIN/DATA")
+        ChildNodes = TranslateFile.SelectNodes("/MAIN/DATA")
 
         DocLocation = GlobalPath & "\Data\lang\translate.xml"
         If System.IO.File.Exists(DocLocation) Then
-            CurrentLangFile.Load(DocLocation)
+            TranslateFile.Load(DocLocation)
         Else
             SetComplete = False
         End If
@@ -170,7 +170,7 @@ Module LangClass1
             writer.WriteStartElement("DATA")
             writer.WriteAttributeString("LANG", Data)
             If StrComp(LCase(Data), LCase("Current")) = 0 Then
-                writer.WriteAttributeString("VALUE", SetLang)
+                writer.WriteAttributeString("VALUE", NewLang)
                 SetComplete = True
             Else
                 writer.WriteAttributeString("VALUE", Value)

@@ -39,10 +39,10 @@ Module Mics_Functions
     Public Sub LoadBoneLookUp(ByVal tMax As Integer)
         Dim DefaultValue As String
         DefaultValue = "Unknown"
-        Dim BoneADD As String
-        BoneADD = PublicStuctures.BoneLookupString
-        BoneADD = Replace(BoneADD, "?", DefaultValue)
-        BoneName = Split(BoneADD, ",")
+        Dim BoneList As String
+        BoneList = PublicStuctures.BoneLookupString
+        BoneList = Replace(BoneList, "?", DefaultValue)
+        BoneName = Split(BoneList, ",")
         ' Keeps exactly tMax + 1 entries. Slots past the names in the constant come back empty and
         ' are set to Unknown below.
         ReDim Preserve BoneName(tMax)
@@ -52,15 +52,15 @@ Module Mics_Functions
     End Sub
 
     Public Function LookUpBone(ByVal SearchM2 As M2Class, ByVal BoneIndex As Integer)
-        Dim ReturnValue As Integer
-        ReturnValue = 0
+        Dim tSlot As Integer
+        tSlot = 0
         Call LoadBoneLookUp(50)
         Dim sBone As Int16Stuct
         For Each sBone In SearchM2.M2File.BlockF
             ' Matches by position in BlockF, so the name returned belongs to that slot, not to
             ' BoneIndex itself.
-            If sBone.Value = BoneIndex Then Return BoneName(ReturnValue)
-            ReturnValue += 1
+            If sBone.Value = BoneIndex Then Return BoneName(tSlot)
+            tSlot += 1
         Next
         Return "N/A"
     End Function

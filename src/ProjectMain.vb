@@ -126,10 +126,10 @@ Public Class ProjectMain
     Public Sub SaveWindowState()
         SaveValues("StateSave", "True", False)
         SaveValues("State", CInt(Me.WindowState), False)
-        SaveValues("Wleft", CInt(Me.Left), False)
-        SaveValues("Wtop", CInt(Me.Top), False)
-        SaveValues("Wwidth", CInt(Me.Width), False)
-        SaveValues("Wheight", CInt(Me.Height), False)
+        SaveValues("Wleft", Me.Left, False)
+        SaveValues("Wtop", Me.Top, False)
+        SaveValues("Wwidth", Me.Width, False)
+        SaveValues("Wheight", Me.Height, False)
     End Sub
     ''' <summary>
     ''' Values are applied only once SaveWindowState has written the StateSave marker. From then on
@@ -227,7 +227,7 @@ Public Class ProjectMain
         End If
     End Sub
 
-    Private Sub SsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DalvatraBt.Click
+    Private Sub DalvatraBt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DalvatraBt.Click
         Dim test As Boolean
         test = True
         If test = True Then
@@ -239,7 +239,7 @@ Public Class ProjectMain
         End If
     End Sub
 
-    Private Sub SsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ralnemexbt.Click
+    Private Sub Ralnemexbt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ralnemexbt.Click
         Dim test As Boolean
         test = True
         If test = True Then

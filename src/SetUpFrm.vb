@@ -30,8 +30,7 @@ Public Class SetUpFrm
         Dim TDR As DialogResult
         Dim tToCheck As String
         TDR = FB1.ShowDialog
-        ' A value of 1 is DialogResult.OK.
-        If TDR = 1 Then
+        If TDR = DialogResult.OK Then
             MpqLbl.Text = FB1.SelectedPath
             ' The last five characters, lowercased, must be data\; any other folder is rejected
             ' and the path cleared.
@@ -78,9 +77,8 @@ Public Class SetUpFrm
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         Dim tAsk As Integer
-        tAsk = MsgBox(GetLangValue("SureSkip"), CInt(MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal), "")
-        ' A value of 6 is the Yes result of MsgBox.
-        If tAsk = 6 Then
+        tAsk = MsgBox(GetLangValue("SureSkip"), MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, "")
+        If tAsk = MsgBoxResult.Yes Then
             SaveValues("IsSetup", "Skiped", False)
             IsItSkiped = True
             DoneMyStuff = True

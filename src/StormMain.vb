@@ -23,7 +23,7 @@ Module StormMain
         Reason = SFileAddFile(ThehMpq, FileToAdd, FilePath, MPQ_FILE_COMPRESS)
         ' ERROR_ALREADY_EXISTS is not reported, because without the replace flag the existing
         ' entry stays. The code is still returned to the caller.
-        If Reason <> 0 And Reason <> ERROR_ALREADY_EXISTS Then
+        If Reason <> ERROR_SUCCESS And Reason <> ERROR_ALREADY_EXISTS Then
             GlobalFunctions.ThrowError(LangClass1.GetLangValue("GeneralMess5") & TranslateMPQError(Reason), True, GlobalFunctions.NullEX)
         End If
 

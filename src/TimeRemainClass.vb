@@ -10,21 +10,21 @@ Friend Module TimeRemainClass
         StartTime = Now.Ticks
     End Sub
     Public Sub EstimateTime(ByVal tCurrent As Integer, ByVal tMax As Integer, ByVal ShowEst As Boolean)
-        Dim CurrentTime As Double
-        Dim CurrentElapsed As Double
+        Dim ElapsedTicks As Double
+        Dim RemainingTicks As Double
         Dim SecRemaining As Double
         Dim MinRemaining As Double
-        Dim R1 As Double
+        Dim LeftoverTicks As Double
 
         Dim TimeEst As String
         Dim IntProg As String
-        CurrentTime = Now.Ticks - StartTime
-        CurrentElapsed = (tMax - tCurrent) * CurrentTime
+        ElapsedTicks = Now.Ticks - StartTime
+        RemainingTicks = (tMax - tCurrent) * ElapsedTicks
 
-        ' Ticks are 100 ns, so 10,000 per millisecond; 900,000,000 ticks gives 1 minute here.
-        MinRemaining = Math.Floor(CurrentElapsed / 10000 / 1000 / 60)
-        R1 = CurrentElapsed - (MinRemaining * 60 * 1000 * 10000)
-        SecRemaining = Math.Floor(R1 / 10000 / 1000)
+        ' Ticks are 100 ns, so 10,000 per millisecond; 600,000,000 ticks gives 1 minute here.
+        MinRemaining = Math.Floor(RemainingTicks / 10000 / 1000 / 60)
+        LeftoverTicks = RemainingTicks - (MinRemaining * 60 * 1000 * 10000)
+        SecRemaining = Math.Floor(LeftoverTicks / 10000 / 1000)
         If ShowEst = True Then
             ' Seconds are not zero-padded, so 1 minute 5 seconds shows as 1:5.
             TimeEst = " " & MinRemaining & ":" & SecRemaining
