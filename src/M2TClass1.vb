@@ -9,7 +9,7 @@ Module M2TClass1
         Dim MyParentNode As TreeNode
         Dim MyNode As TreeNode
         Dim M2Nmae As String
-        M2Nmae = System.IO.Path.GetFileName((MyM2.FileLoc))
+        M2Nmae = System.IO.Path.GetFileName(MyM2.FileLoc)
         ' The root text joins the file name on disk with the model's internal name, so two roots
         ' from the same file name can still be told apart.
         MyParentNode = MyTree.Nodes.Add(M2Nmae & " -- " & MyM2.M2File.InternalName)
@@ -179,8 +179,8 @@ Module M2TClass1
             c = 0
             Dim MyNode2 As TreeNode
             MyNode2 = MyParentNode.Nodes.Add("ANIMATION BLOCK")
-            For Each testvar As AnimationBlock In MyParticle.AnimationBlock
-                AddAnimeToTree(ParicaleNames(c), testvar, MyNode2)
+            For Each MyBlock As AnimationBlock In MyParticle.AnimationBlock
+                AddAnimeToTree(ParicaleNames(c), MyBlock, MyNode2)
                 c = c + 1
             Next
             AddtoTree("Midpoint", MyParticle.Midpoint, MyParentNode)
@@ -252,7 +252,6 @@ Module M2TClass1
     End Sub
     Private Sub AddAnimeToTree(ByVal tName As String, ByVal tAnime As AnimationBlock, ByVal tNode As System.Windows.Forms.TreeNode)
         Dim i As Integer
-        Dim val As Decimal
         Dim tVariable As String
         Dim tValue As String
         Dim tNode2 As System.Windows.Forms.TreeNode
@@ -304,8 +303,7 @@ Module M2TClass1
             ' leading spaces each, so a three-component row reads "  1  2  3".
             For l As Integer = 0 To UBound(tAnime.ValueData, 2)
                 If IsNumeric(tAnime.ValueData(j, l).Value) = True And InStr(tAnime.ValueData(j, l).Value, "NaN") = True Then
-                    val = CDec(tAnime.ValueData(j, l).Value)
-                    tValue = val.ToString
+                    tValue = CDec(tAnime.ValueData(j, l).Value).ToString
                 Else
                     tValue = tAnime.ValueData(j, l).Value
                 End If

@@ -141,23 +141,23 @@ Module MEBounding
             InputFile.Position = 236
 
             Dim NumOfIndy As Integer = FileIn.ReadInt32
-            Dim ioffsetd As Integer = FileIn.ReadInt32
+            Dim IndyOffset As Integer = FileIn.ReadInt32
             Dim NumOfVerts As Integer = FileIn.ReadInt32
-            Dim voffsetd As Integer = FileIn.ReadInt32
+            Dim VertOffset As Integer = FileIn.ReadInt32
             Dim NumOfNorms As Integer = FileIn.ReadInt32
-            Dim noffsetd As Integer = FileIn.ReadInt32
+            Dim NormOffset As Integer = FileIn.ReadInt32
 
-            Dim Tock(), Sock(), Fock() As String
-            ' Each array keeps one empty slot at its end, so after three faces UBound(Fock) is 3
+            Dim NormList(), VertList(), FaceList() As String
+            ' Each array keeps one empty slot at its end, so after three faces UBound(FaceList) is 3
             ' and equals the line count.
-            ReDim Preserve Fock(0)
-            ReDim Preserve Sock(0)
-            ReDim Preserve Tock(0)
+            ReDim Preserve FaceList(0)
+            ReDim Preserve VertList(0)
+            ReDim Preserve NormList(0)
 
             Dim dovalue As Integer = 0
             Dim dsvalue As Short = 0
 
-            InputFile.Position = noffsetd
+            InputFile.Position = NormOffset
 
             While OBJFile.EndOfStream = False
                 Application.DoEvents()
@@ -169,95 +169,96 @@ Module MEBounding
                             Dim CVert As String
                             ' The two-space form is removed first so "v  1 2 3" still leaves "1 2
                             ' 3".
-                            CVert = Strings.LCase(temp).Replace(Strings.LCase("v  "), "")
-                            CVert = CVert.Replace(Strings.LCase("v "), "")
-                            Sock(UBound(Sock)) = CVert
-                            ReDim Preserve Sock(UBound(Sock) + 1)
+                            CVert = Strings.LCase(temp).Replace("v  ", "")
+                            CVert = CVert.Replace("v ", "")
+                            VertList(UBound(VertList)) = CVert
+                            ReDim Preserve VertList(UBound(VertList) + 1)
                         Case "f "
                             Dim CVert As String
-                            CVert = Strings.LCase(temp).Replace(Strings.LCase("f  "), "")
-                            CVert = CVert.Replace(Strings.LCase("f "), "")
+                            CVert = Strings.LCase(temp).Replace("f  ", "")
+                            CVert = CVert.Replace("f ", "")
 
-                            Fock(UBound(Fock)) = CVert
-                            ReDim Preserve Fock(UBound(Fock) + 1)
+                            FaceList(UBound(FaceList)) = CVert
+                            ReDim Preserve FaceList(UBound(FaceList) + 1)
                         Case "vn"
                             Dim CVert As String
-                            CVert = Strings.LCase(temp).Replace(Strings.LCase("vn  "), "")
-                            CVert = CVert.Replace(Strings.LCase("vn "), "")
+                            CVert = Strings.LCase(temp).Replace("vn  ", "")
+                            CVert = CVert.Replace("vn ", "")
 
-                            Tock(UBound(Tock)) = CVert
-                            ReDim Preserve Tock(UBound(Tock) + 1)
+                            NormList(UBound(NormList)) = CVert
+                            ReDim Preserve NormList(UBound(NormList) + 1)
                     End Select
                 End If
             End While
 
             OBJFile.Close()
 
-            Dim npoly, nvow, nvertices, svows, nvn, ngroups As Integer
+            Dim NewNumOfIndy, NewIndyOffset, NewNumOfVerts, NewVertOffset, NewNumOfNorms, NewNormOffset As Integer
 
             ' If the OBJ has more faces, vertices or normals than the header allows (generated
             ' normals are one per face), new sections are written at the end of the file. Otherwise
             ' the existing sections are overwritten in place.
-            If NumOfIndy / 3 < UBound(Fock) Or NumOfVerts < UBound(Sock) Or NumOfNorms < UBound(Tock) Or (GenNormals And NumOfNorms < UBound(Fock)) Then
+            If NumOfIndy / 3 < UBound(FaceList) Or NumOfVerts < UBound(VertList) Or NumOfNorms < UBound(NormList) Or (GenNormals And NumOfNorms < UBound(FaceList)) Then
                 Dim LenOf As Double = InputFile.Length
-                npoly = UBound(Fock) * 3
-                nvow = LenOf
+                NewNumOfIndy = UBound(FaceList) * 3
+                NewIndyOffset = LenOf
 
-                InputFile.Position = nvow
+                InputFile.Position = NewIndyOffset
 
-                For i As Integer = 1 To npoly
+                For i As Integer = 1 To NewNumOfIndy
                     FileBack.Write(dsvalue)
                 Next i
 
-                nvertices = UBound(Sock)
-                ' The vertex block starts npoly * 4 bytes after the index block. With 100 faces
-                ' (300 indices) it starts 1200 bytes past nvow.
-                svows = nvow + (npoly * 4)
-                InputFile.Position = svows
+                NewNumOfVerts = UBound(VertList)
+                ' The vertex block starts NewNumOfIndy * 4 bytes after the index block. With 100
+                ' faces (300 indices) it starts 1200 bytes past NewIndyOffset.
+                NewVertOffset = NewIndyOffset + (NewNumOfIndy * 4)
+                InputFile.Position = NewVertOffset
 
-                For i As Integer = 1 To nvertices
+                For i As Integer = 1 To NewNumOfVerts
                     FileBack.Write(dovalue)
                     FileBack.Write(dovalue)
                     FileBack.Write(dovalue)
                 Next i
 
                 If GenNormals = True Then
-                    nvn = npoly / 3
-                    ' Each vertex takes 12 bytes, so the normals follow at svows + nvertices * 12.
-                    ngroups = svows + ((nvertices * 3) * 4)
+                    NewNumOfNorms = NewNumOfIndy / 3
+                    ' Each vertex takes 12 bytes, so the normals follow at NewVertOffset +
+                    ' NewNumOfVerts * 12.
+                    NewNormOffset = NewVertOffset + ((NewNumOfVerts * 3) * 4)
 
-                    InputFile.Position = ngroups
+                    InputFile.Position = NewNormOffset
 
-                    For i As Integer = 1 To nvn
+                    For i As Integer = 1 To NewNumOfNorms
                         FileBack.Write(dovalue)
                         FileBack.Write(dovalue)
                         FileBack.Write(dovalue)
                     Next i
                 End If
             Else
-                npoly = UBound(Fock) * 3
-                nvow = ioffsetd
-                nvertices = UBound(Sock)
-                svows = voffsetd
-                nvn = npoly / 3
-                ngroups = noffsetd
+                NewNumOfIndy = UBound(FaceList) * 3
+                NewIndyOffset = IndyOffset
+                NewNumOfVerts = UBound(VertList)
+                NewVertOffset = VertOffset
+                NewNumOfNorms = NewNumOfIndy / 3
+                NewNormOffset = NormOffset
             End If
 
             ' Without GenNormals, the header keeps its old normal count and offset.
             InputFile.Position = 236
-            FileBack.Write(npoly)
-            FileBack.Write(nvow)
-            FileBack.Write(nvertices)
-            FileBack.Write(svows)
+            FileBack.Write(NewNumOfIndy)
+            FileBack.Write(NewIndyOffset)
+            FileBack.Write(NewNumOfVerts)
+            FileBack.Write(NewVertOffset)
             If GenNormals = True Then
-                FileBack.Write(nvn)
-                FileBack.Write(ngroups)
+                FileBack.Write(NewNumOfNorms)
+                FileBack.Write(NewNormOffset)
             End If
 
-            InputFile.Position = nvow
+            InputFile.Position = NewIndyOffset
 
-            For i As Integer = 0 To UBound(Fock) - 1
-                temp = Fock(i).ToString
+            For i As Integer = 0 To UBound(FaceList) - 1
+                temp = FaceList(i).ToString
                 Dim theindy() As String
                 theindy = Split(temp, " ")
 
@@ -267,12 +268,12 @@ Module MEBounding
                 FileBack.Write(Short.Parse(theindy(1) - 1))
                 FileBack.Write(Short.Parse(theindy(2) - 1))
             Next i
-            InputFile.Position = svows
+            InputFile.Position = NewVertOffset
 
             Dim v() As String
 
-            For i As Integer = 0 To UBound(Sock) - 1
-                temp = Sock(i).ToString
+            For i As Integer = 0 To UBound(VertList) - 1
+                temp = VertList(i).ToString
                 v = Split(temp, " ")
 
                 FileBack.Write(Single.Parse(v(0)))
@@ -280,11 +281,11 @@ Module MEBounding
                 FileBack.Write(Single.Parse(v(2)))
             Next i
             If GenNormals = True Then
-                InputFile.Position = ngroups
+                InputFile.Position = NewNormOffset
 
-                ' One normal is written per face, because nvn equals the face count.
-                For i As Integer = 0 To nvn - 1
-                    temp = Fock(i)
+                ' One normal is written per face, because NewNumOfNorms equals the face count.
+                For i As Integer = 0 To NewNumOfNorms - 1
+                    temp = FaceList(i)
                     Dim theindy() As String
                     Dim x, x1, x2, x3 As Single
                     Dim y, y1, y2, y3 As Single
@@ -297,9 +298,9 @@ Module MEBounding
 
                     Dim vone(), vtwo(), vtre() As String
 
-                    vone = Split(Sock(theindy(0) - 1), " ")
-                    vtwo = Split(Sock(theindy(1) - 1), " ")
-                    vtre = Split(Sock(theindy(2) - 1), " ")
+                    vone = Split(VertList(theindy(0) - 1), " ")
+                    vtwo = Split(VertList(theindy(1) - 1), " ")
+                    vtre = Split(VertList(theindy(2) - 1), " ")
 
                     x1 = Single.Parse(vone(0))
                     y1 = Single.Parse(vone(1))

@@ -174,7 +174,7 @@ Public Class MEfrm
     ''' Order matters: localize sets the control texts first, then the unlock flips the visibility
     ''' and enabled flags, then the title is built.
     ''' </summary>
-    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MEfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         localize()
         ' The designer starts these controls hidden or disabled, so in the normal version the
         ' bounding-box OBJ import and the extra options cannot be used.

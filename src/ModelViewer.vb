@@ -80,7 +80,7 @@ Public Class ModelViewer
 
         Combine = Scene.MergeMeshes(ModelMesh, CirleMesh)
     End Sub
-    Private Sub _3dClassFrm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ModelViewer_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         SceneBox.Width = Me.Width
         SceneBox.Height = Me.Height
     End Sub
@@ -107,7 +107,7 @@ Public Class ModelViewer
 
 
             Else
-                newRot = RotXStart + ((MouseXStart - e.Location.X) / 1)
+                newRot = RotXStart + (MouseXStart - e.Location.X)
 
                 Combine.SetRotation(0, newRot, 0)
 
@@ -238,13 +238,12 @@ Public Class ModelViewer
 
     End Sub
     Private Sub LoadTexures()
-        Dim MyCounter As Integer
-        MyCounter = TextureFactory.LoadTexture("Data\Images\marble.jpg", "marble")
-        MyCounter = TextureFactory.LoadTexture("Data\Images\cinder.bmp", "wood")
-        MyCounter = TextureFactory.LoadTexture("Data\Images\granite.bmp", "granite")
-        MyCounter = TextureFactory.LoadTexture("Data\Images\metal.bmp", "metal")
-        MyCounter = TextureFactory.LoadTexture("Data\Images\sandstone.bmp", "sandstone")
-        MyCounter = TextureFactory.LoadTexture("Data\Images\oldrock.bmp", "oldrock")
+        TextureFactory.LoadTexture("Data\Images\marble.jpg", "marble")
+        TextureFactory.LoadTexture("Data\Images\cinder.bmp", "wood")
+        TextureFactory.LoadTexture("Data\Images\granite.bmp", "granite")
+        TextureFactory.LoadTexture("Data\Images\metal.bmp", "metal")
+        TextureFactory.LoadTexture("Data\Images\sandstone.bmp", "sandstone")
+        TextureFactory.LoadTexture("Data\Images\oldrock.bmp", "oldrock")
 
 
     End Sub
@@ -261,7 +260,7 @@ Public Class ModelViewer
         Dim br As System.IO.BinaryReader = New System.IO.BinaryReader(fs)
 
         Try
-            Dim tint As Integer
+            Dim tVertOffset As Integer
             Dim M2_Verison As Byte
 
             Dim x, y, z As Single
@@ -315,9 +314,9 @@ Public Class ModelViewer
             ReDim tNormals(NumOfVertices, 3)
 
             tCounter = 0
-            For tint = OffSetVertices To tEndVer Step 48
+            For tVertOffset = OffSetVertices To tEndVer Step 48
                 Application.DoEvents()
-                fs.Position = tint
+                fs.Position = tVertOffset
                 x = br.ReadSingle
                 y = br.ReadSingle
                 z = br.ReadSingle
@@ -326,7 +325,7 @@ Public Class ModelViewer
                 tVertex(tCounter, 2) = z
                 tVertex(tCounter, 3) = y
 
-                fs.Position = (tint + 20)
+                fs.Position = (tVertOffset + 20)
                 x = br.ReadSingle
                 y = br.ReadSingle
                 z = br.ReadSingle
@@ -338,26 +337,26 @@ Public Class ModelViewer
 
             Next
             fs.Position = OffSetIndicies
-            Dim sx, sy As Integer
+            Dim NumOfTris, LookupOffset As Integer
             ' The index header is six Int32 values: the vertex index list's count and offset, then the
             ' triangle list's count and offset. The rest are skipped.
             NumOfIndicies = br.ReadInt32()
-            sy = br.ReadInt32()
-            sx = br.ReadInt32()
+            LookupOffset = br.ReadInt32()
+            NumOfTris = br.ReadInt32()
             DataOffSet = br.ReadInt32()
 
             Useless = br.ReadInt32()
             Useless = br.ReadInt32()
             ' Each triangle entry points into the vertex index list, which points to the vertex.
             Dim tLookup(NumOfIndicies) As Integer
-            fs.Position = sy
+            fs.Position = LookupOffset
             For tCounter = 0 To NumOfIndicies - 1 : tLookup(tCounter) = br.ReadUInt16() : Next
             fs.Position = DataOffSet
             ' Three Int16 indices per triangle, so 36 indices give 12 triangles.
-            ReDim tIndex((sx / 3), 3)
+            ReDim tIndex((NumOfTris / 3), 3)
             tCounter = 0
 
-            For tCounter2 = 1 To sx / 3
+            For tCounter2 = 1 To NumOfTris / 3
                 Application.DoEvents()
                 Ver1 = br.ReadInt16()
                 Ver2 = br.ReadInt16()

@@ -9,7 +9,7 @@ Module PEClass1
     Public Sub PopulateAnimationList(ByVal AnimationList As ListBox, ByVal tParticalIndex As Integer, ByVal tParmIndex As Integer)
         AnimationList.Items.Clear()
 
-        For a As Object = 0 To UBound(ParticalM2.M2File.Particles(tParticalIndex).AnimationBlock(tParmIndex).ValueData)
+        For a As Integer = 0 To UBound(ParticalM2.M2File.Particles(tParticalIndex).AnimationBlock(tParmIndex).ValueData)
             AnimationList.Items.Add(a)
         Next a
 
@@ -26,7 +26,7 @@ Module PEClass1
     Public Sub PopulateParticalList(ByVal MyCombo As ComboBox)
         MyCombo.Items.Clear()
 
-        For a As Object = 0 To UBound(ParticalM2.M2File.Particles)
+        For a As Integer = 0 To UBound(ParticalM2.M2File.Particles)
             MyCombo.Items.Add(a)
         Next a
 

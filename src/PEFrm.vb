@@ -100,7 +100,7 @@ Public Class PEFrm
         End If
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ParmList.KeyPress
+    Private Sub ParmList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ParmList.KeyPress
         ' Same as for ParticalCombo: ParmList can only pick one of its ten fixed entries.
         e.Handled = True
     End Sub
