@@ -102,7 +102,7 @@ Module DBCClassArray
     Public Function LoadIntoArray3(ByVal tFile As String, ByVal ReadString As String) As String(,,)
         Dim mStream As FileStream
         Dim mBinary As BinaryReader
-        Dim tFieldCount As Integer
+        Dim tLastField As Integer
         Dim tTemp As String(,,)
         Dim tWDBHeader As DBCVars.DBCHeader
 
@@ -111,13 +111,13 @@ Module DBCClassArray
         mStream = New FileStream(tFile, FileMode.Open, FileAccess.Read)
         mBinary = New BinaryReader(mStream)
         Try
-            tFieldCount = tWDBHeader.Fields - 1
+            tLastField = tWDBHeader.Fields - 1
 
-            ReDim tTemp(tWDBHeader.Records - 1, tFieldCount, 2)
+            ReDim tTemp(tWDBHeader.Records - 1, tLastField, 2)
             mStream.Position = 20
             For Rec As Integer = 0 To tWDBHeader.Records - 1
                 mStream.Position = 20 + (Rec * tWDBHeader.RecordSize)
-                For Curr As Integer = 0 To tFieldCount
+                For Curr As Integer = 0 To tLastField
                     ' Unlike the other loaders there is no LCase here, so the type name must already
                     ' be lower case.
                     Select Case ReadString 'Get Type

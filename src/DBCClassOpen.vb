@@ -64,16 +64,16 @@ Module DBCClassOpen
         ' The saved position is just past the 4-byte offset field, so after the call the stream
         ' sits as if an int had been read. This lets field-by-field loops carry on.
         Dim tTempOffset As Integer
-        Dim tString As Integer
+        Dim tStringOffset As Integer
 
         'Define values
         tFinalString = ""
         'Save the offset to return to after done reading the string
         tTempOffset = CInt(OurStream.Position + 4)
         'Get the offset version of the string
-        tString = tBR.ReadInt32
+        tStringOffset = tBR.ReadInt32
         'Move to the offset of the string
-        OurStream.Position = tStringBlockOffset + tString
+        OurStream.Position = tStringBlockOffset + tStringOffset
         'Get the string
         Do
             tTempString = CStr(tBR.ReadChar)

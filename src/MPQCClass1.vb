@@ -41,22 +41,22 @@ Module MPQCClass1
     End Sub
     'Loads item display info
     Public Sub LoadItemInfo()
-        Dim tReadString As DBCVars.DBCHeader, tFileName As String, tCount As Integer, i As Integer
+        Dim tHeader As DBCVars.DBCHeader, tFileName As String, tCount As Integer, i As Integer
 
         tFileName = GlobalPath & "\data\batch\ItemDisplayInfo.dbc"
 
-        tReadString = GetDBCHeader(tFileName)
+        tHeader = GetDBCHeader(tFileName)
         tCount = 0
         ' DBC records are read from 1, while MyWDB starts at 0, so record i lands in MyWDB(i - 1).
-        For i = 1 To tReadString.Records
+        For i = 1 To tHeader.Records
             ReDim Preserve MyWDB(tCount)
             ' Keeps the form responsive while many records are read.
             Application.DoEvents()
-            MyWDB(tCount).DisplayID = ReadDBCValue(tReadString, tFileName, i, 1, "int")
-            MyWDB(tCount).ModelLeft = ReadDBCValue(tReadString, tFileName, i, 2, "string")
-            MyWDB(tCount).ModelRight = ReadDBCValue(tReadString, tFileName, i, 3, "string")
-            MyWDB(tCount).TextureLeft = ReadDBCValue(tReadString, tFileName, i, 4, "string")
-            MyWDB(tCount).TextureRight = ReadDBCValue(tReadString, tFileName, i, 5, "string")
+            MyWDB(tCount).DisplayID = ReadDBCValue(tHeader, tFileName, i, 1, "int")
+            MyWDB(tCount).ModelLeft = ReadDBCValue(tHeader, tFileName, i, 2, "string")
+            MyWDB(tCount).ModelRight = ReadDBCValue(tHeader, tFileName, i, 3, "string")
+            MyWDB(tCount).TextureLeft = ReadDBCValue(tHeader, tFileName, i, 4, "string")
+            MyWDB(tCount).TextureRight = ReadDBCValue(tHeader, tFileName, i, 5, "string")
             tCount += 1
         Next i
 
@@ -83,7 +83,7 @@ Module MPQCClass1
     End Sub
     'Adds actual file info
     Public Sub AddModelToStack(ByVal tDisplayID As Integer, ByVal tSubId As Integer, ByVal tName As String)
-        Dim tString As String = "Item\ObjectComponents\", i As Integer, tIndex As Integer
+        Dim tBasePath As String = "Item\ObjectComponents\", i As Integer, tIndex As Integer
 
         ' FindIndex returns -1 when no row matches, so an unknown display ID adds no item.
         tIndex = FindIndex(tDisplayID)
@@ -106,10 +106,10 @@ Module MPQCClass1
                 ReDim Preserve MyItems.Ammo(i)
                 MyItems.Ammo(i).Name = tName
                 MyItems.Ammo(i).DisplayID = tDisplayID
-                MyItems.Ammo(i).BLP = tString & "ammo\" & MyWDB(tIndex).TextureLeft & ".blp"
+                MyItems.Ammo(i).BLP = tBasePath & "ammo\" & MyWDB(tIndex).TextureLeft & ".blp"
                 ' For example, "Axe.mdx" becomes "Item\ObjectComponents\ammo\Axe.m2". Replace is
                 ' case-sensitive here, so ".MDX" is left unchanged.
-                MyItems.Ammo(i).Model = tString & "ammo\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
+                MyItems.Ammo(i).Model = tBasePath & "ammo\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
 
             Case 1 'head
                 If MyItems.Head Is Nothing Then
@@ -121,8 +121,8 @@ Module MPQCClass1
                 ReDim Preserve MyItems.Head(i)
                 MyItems.Head(i).Name = tName
                 MyItems.Head(i).DisplayID = tDisplayID
-                MyItems.Head(i).BLP = tString & "head\" & MyWDB(tIndex).TextureLeft & ".blp"
-                MyItems.Head(i).Model = tString & "head\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
+                MyItems.Head(i).BLP = tBasePath & "head\" & MyWDB(tIndex).TextureLeft & ".blp"
+                MyItems.Head(i).Model = tBasePath & "head\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
             Case 14 'shield
                 If MyItems.Shield Is Nothing Then
                     i = 0
@@ -133,8 +133,8 @@ Module MPQCClass1
                 ReDim Preserve MyItems.Shield(i)
                 MyItems.Shield(i).Name = tName
                 MyItems.Shield(i).DisplayID = tDisplayID
-                MyItems.Shield(i).BLP = tString & "shield\" & MyWDB(tIndex).TextureLeft & ".blp"
-                MyItems.Shield(i).Model = tString & "shield\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
+                MyItems.Shield(i).BLP = tBasePath & "shield\" & MyWDB(tIndex).TextureLeft & ".blp"
+                MyItems.Shield(i).Model = tBasePath & "shield\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
             Case 3 'shoulder
                 If MyItems.Shoulder Is Nothing Then
                     i = 0
@@ -145,8 +145,8 @@ Module MPQCClass1
                 ReDim Preserve MyItems.Shoulder(i)
                 MyItems.Shoulder(i).Name = tName
                 MyItems.Shoulder(i).DisplayID = tDisplayID
-                MyItems.Shoulder(i).BLP = tString & "shoulder\" & MyWDB(tIndex).TextureLeft & ".blp"
-                MyItems.Shoulder(i).Model = tString & "shoulder\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
+                MyItems.Shoulder(i).BLP = tBasePath & "shoulder\" & MyWDB(tIndex).TextureLeft & ".blp"
+                MyItems.Shoulder(i).Model = tBasePath & "shoulder\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
             Case Else 'Weapon
                 If MyItems.Weapon Is Nothing Then
                     i = 0
@@ -157,8 +157,8 @@ Module MPQCClass1
                 ReDim Preserve MyItems.Weapon(i)
                 MyItems.Weapon(i).Name = tName
                 MyItems.Weapon(i).DisplayID = tDisplayID
-                MyItems.Weapon(i).BLP = tString & "weapon\" & MyWDB(tIndex).TextureLeft & ".blp"
-                MyItems.Weapon(i).Model = tString & "weapon\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
+                MyItems.Weapon(i).BLP = tBasePath & "weapon\" & MyWDB(tIndex).TextureLeft & ".blp"
+                MyItems.Weapon(i).Model = tBasePath & "weapon\" & Replace(MyWDB(tIndex).ModelLeft, ".mdx", ".m2")
 
         End Select
     End Sub

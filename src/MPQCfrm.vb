@@ -1,9 +1,9 @@
+''' <summary>
+''' Form that packs an item's model and texture, plus up to four checked extra textures, into
+''' one archive file.
+''' </summary>
 Public Class MPQCfrm
 
-    ''' <summary>
-    ''' Form that packs an item's model and texture, plus up to four checked extra textures, into
-    ''' one archive file.
-    ''' </summary>
     Public IsLoaded As Boolean
 
     Private Sub MPQCfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -18,10 +18,10 @@ Public Class MPQCfrm
         Else
             Me.Height = ListBox.Height + ListBox.Top + 30
         End If
-        Dim str As String = GlobalFunctions.GlobalPath + "\data\batch\Items-Path1.txt"
+        Dim PathFile As String = GlobalFunctions.GlobalPath + "\data\batch\Items-Path1.txt"
         ' Resets the active list to the default file each time the form loads.
         MPQCClass2.ItemsFileName = "Items-Path1.txt"
-        If IO.File.Exists(str) Then
+        If IO.File.Exists(PathFile) Then
             LoadBtb.Text = "List Already Created"
             MPQCClass2.PopulateList(ItemsList)
             IsLoaded = True
@@ -39,7 +39,7 @@ Public Class MPQCfrm
     End Sub
     Private Sub LoadBtb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadBtb.Click
         ' Keeps the title so it can be restored after the "please wait" text.
-        Dim Str As String = Me.Text
+        Dim OldTitle As String = Me.Text
         Try
             If IsLoaded Then
                 ' An existing list is rebuilt only if the user confirms.
@@ -57,10 +57,10 @@ Public Class MPQCfrm
         Catch ex As Exception
             GlobalFunctions.ThrowError(LangClass1.GetLangValue("Unknown1"), False, ex)
             Me.Enabled = True
-            Me.Text = Str
+            Me.Text = OldTitle
         End Try
         Me.Enabled = True
-        Me.Text = Str
+        Me.Text = OldTitle
     End Sub
     Private Sub MakeListStuff()
         ' The path file must be written before PopulateList reads it.
@@ -100,8 +100,7 @@ Public Class MPQCfrm
         End If
     End Sub
     Private Sub SearchFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchFrom.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             SearchToSub()
         End If
     End Sub
@@ -129,14 +128,14 @@ Public Class MPQCfrm
                 Exit Sub
             End If
             If IO.File.Exists(ItemDir) Then
-                Dim Vas As MsgBoxResult = MsgBox("File Exists! Do you want to OverWrite?" & vbCrLf & "Yes will Merge Files" & vbCrLf & "No will Delete Files", MsgBoxStyle.YesNoCancel, "")
+                Dim Answer As MsgBoxResult = MsgBox("File Exists! Do you want to OverWrite?" & vbCrLf & "Yes will Merge Files" & vbCrLf & "No will Delete Files", MsgBoxStyle.YesNoCancel, "")
                 ' Yes keeps the existing archive so the files are added into it; No deletes it
                 ' first.
-                If Vas = MsgBoxResult.Yes Then
+                If Answer = MsgBoxResult.Yes Then
                     'Nutin
-                ElseIf Vas = MsgBoxResult.No Then
+                ElseIf Answer = MsgBoxResult.No Then
                     IO.File.Delete(ItemDir)
-                ElseIf Vas = MsgBoxResult.Cancel Then
+                ElseIf Answer = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
             End If
@@ -233,13 +232,13 @@ Public Class MPQCfrm
         CDClass1.OpenFile(FileBLP4, "blp")
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadListbtb.Click
+    Private Sub LoadListbtb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadListbtb.Click
         ' Loads the chosen list without rebuilding it.
         MPQCClass2.ItemsFileName = ListCombo.Text
         MPQCClass2.PopulateList(ItemsList)
         IsLoaded = True
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ListCombo.KeyPress
+    Private Sub ListCombo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ListCombo.KeyPress
     End Sub
 End Class

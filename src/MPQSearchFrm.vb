@@ -61,8 +61,8 @@ Public Class MPQSearchFrm
    End Sub
 
    Private Sub SearchTxT_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTxT.KeyPress
-      ' 13 is Enter, which runs the same search as the button.
-      If Asc(e.KeyChar) = 13 Then
+      ' Enter runs the same search as the button.
+      If Asc(e.KeyChar) = Keys.Enter Then
          SearchSub()
       End If
    End Sub

@@ -6,9 +6,9 @@ Module RCclass
     ''' in paths.txt.
     ''' </summary>
     Sub ChangeRace(ByVal SavePath As String, ByVal DataPath As String, ByVal FromRaceIndex As Integer, ByVal FromSex As String, ByVal ToRaceIndex As Integer, ByVal ToSex As String, ByVal HelmFix As Boolean)
-        Dim tmpBase As String, tmpBase2 As String, tmpHD As String, tmpName As String, Line() As String, tmpExtract As String, Length As Integer
-        Dim MainPath As String, MainPath2 As String, FromPath As String, ToPath As String, Line2() As String, tmpLine As String, TotalCount As Integer
-        Dim FS As IO.StreamReader, bb As Integer, tmpPath As String
+        Dim ToBase As String, FromBase As String, tmpHD As String, tmpName As String, Line() As String, tmpExtract As String, LineIndex As Integer
+        Dim MainPath As String, SubMPQ As String, FromPath As String, ToPath As String, Line2() As String, tmpLine As String, TotalCount As Integer
+        Dim FS As IO.StreamReader, LineCount As Integer, tmpPath As String
         ' The patch archive is rebuilt from scratch on each run.
         If IO.File.Exists(SavePath) = True Then IO.File.Delete(SavePath)
         ' Race code plus the first letter of the sex, e.g. ShortPath "Ab" with "Female" gives
@@ -16,8 +16,8 @@ Module RCclass
         FromPath = Races(FromRaceIndex).ShortPath & Left$(FromSex, 1)
         ToPath = Races(ToRaceIndex).ShortPath & Left$(ToSex, 1)
         ' Lower-cased because the replace below runs on a lower-cased path.
-        tmpBase = LCase$(Races(ToRaceIndex).DataPath & ToSex & "\" & Races(ToRaceIndex).InternalName & ToSex)
-        tmpBase2 = Races(FromRaceIndex).DataPath & FromSex & "\" & Races(FromRaceIndex).InternalName & FromSex
+        ToBase = LCase$(Races(ToRaceIndex).DataPath & ToSex & "\" & Races(ToRaceIndex).InternalName & ToSex)
+        FromBase = Races(FromRaceIndex).DataPath & FromSex & "\" & Races(FromRaceIndex).InternalName & FromSex
         TotalCount = 0
         ' Line always has at least one slot, so UBound works even when nothing matches.
         ReDim Line(TotalCount)
@@ -26,7 +26,7 @@ Module RCclass
             Application.DoEvents()
             tmpLine = FS.ReadLine
             ' Both sides are lower-cased, so the binary compare matches regardless of case.
-            If InStr(LCase$(tmpLine), LCase$(tmpBase), CompareMethod.Binary) <> 0 Then
+            If InStr(LCase$(tmpLine), LCase$(ToBase), CompareMethod.Binary) <> 0 Then
                 ReDim Preserve Line(TotalCount)
                 Line(TotalCount) = tmpLine
                 TotalCount = TotalCount + 1
@@ -50,14 +50,14 @@ Module RCclass
             FS.Close()
         End If
         MainPath = DataPath & "\patch.MPQ"
-        MainPath2 = DataPath & "\common.MPQ"
+        SubMPQ = DataPath & "\common.MPQ"
         tmpPath = GlobalPath & "\Data\Work\"
         ' The number of matched lines: the loop's end and the total for progress estimation.
-        bb = TotalCount
+        LineCount = TotalCount
         TotalCount = 0
-        For Length = 0 To bb - 1
+        For LineIndex = 0 To LineCount - 1
             StartTimeCount()
-            Line2 = Split(Line(Length), "&&")
+            Line2 = Split(Line(LineIndex), "&&")
             ' The P or C tag that GetListFile appended picks the archive: patch.MPQ or common.MPQ.
             ' A line without the && separator throws here.
             Select Case LCase$(Line2(1))
@@ -66,17 +66,17 @@ Module RCclass
                     MPQExtractFile(MainPath, Line2(0), tmpPath & IO.Path.GetFileName(Line2(0)))
                 Case "c"
                     Application.DoEvents()
-                    MPQExtractFile(MainPath2, Line2(0), tmpPath & IO.Path.GetFileName(Line2(0)))
+                    MPQExtractFile(SubMPQ, Line2(0), tmpPath & IO.Path.GetFileName(Line2(0)))
             End Select
             ' Paths are listed under the target race, but each file is stored under the source
             ' race's base path, so the source race loads the target race's models.
-            tmpExtract = Replace$(LCase$(Line2(0)), tmpBase, tmpBase2, 1, -1, CompareMethod.Text)
+            tmpExtract = Replace$(LCase$(Line2(0)), ToBase, FromBase, 1, -1, CompareMethod.Text)
             If HelmFix = True Then tmpExtract = Replace$(LCase$(tmpExtract), ToPath, FromPath, 1, -1, CompareMethod.Text)
             tmpName = tmpPath & IO.Path.GetFileName(Line2(0))
             MPQAddFile(SavePath, tmpName, tmpExtract)
             ' Each extracted work copy is removed once it has been added.
             IO.File.Delete(tmpName)
-            EstimateTime(TotalCount, bb, False)
+            EstimateTime(TotalCount, LineCount, False)
             TotalCount += 1
         Next
         Stats(LangClass1.GetLangValue("GeneralStat6"))
@@ -119,7 +119,7 @@ Module RCclass
     ''' </summary>
     Sub GetListFile(ByVal DataPath As String)
         Dim MainPath As String, SubMPQ As String, SaveFile As String, Race(0) As String, Sex(0) As String, tmpPath As String, tmpLine As String, bb As Integer, hh As Integer, fc As Integer, SubPath As Boolean
-        Dim TotalCount As Integer, TotalCount2 As Integer, ShortPath As String, FS As IO.StreamReader, Target1 As String, Target2 As String, yy As Integer, T1 As Integer, Fnc As Integer
+        Dim TotalCount As Integer, TotalCount2 As Integer, ShortPath As String, FS As IO.StreamReader, Target1 As String, Target2 As String, yy As Integer, T1 As Integer, TotalLines As Integer
         Stats(LangClass1.GetLangValue("Converting"))
         DataPath = CapIt(DataPath)
         MainPath = DataPath & "patch.MPQ"
@@ -157,7 +157,7 @@ Module RCclass
         '/ FOR Special search
         Dim temp1 As String, temp2 As String
         ' One progress total covers both listfiles, so fc is not reset between the loops.
-        Fnc = CountLines2(Target1) + CountLines2(Target2)
+        TotalLines = CountLines2(Target1) + CountLines2(Target2)
         fc = 0
         FS = New IO.StreamReader(Target1) '//Read Body and line
         Do Until FS.EndOfStream = True
@@ -171,18 +171,18 @@ Module RCclass
                 ' once per head match, so it can appear twice.
                 If InStr(LCase$(tmpLine), LCase$(Race(bb)), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp1), CompareMethod.Binary) = 0 Then
                     WriteToFile2(tmpLine & "&&P", SaveFile)
-                    GoTo Skip4
+                    Exit For
                 End If
             Next
-Skip4:      For hh = 0 To UBound(Sex)
+            For hh = 0 To UBound(Sex)
                 temp1 = "Item\ObjectComponents\HEAD"
                 temp2 = ".wav"
                 If InStr(LCase$(tmpLine), LCase$(Sex(hh)), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp1), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp2), CompareMethod.Binary) = 0 Then
                     WriteToFile2(tmpLine & "&&P", SaveFile)
-                    GoTo Skip5
+                    Exit For
                 End If
             Next
-Skip5:      EstimateTime(fc, Fnc, False)
+            EstimateTime(fc, TotalLines, False)
             fc += 1
         Loop
         FS.Close()
@@ -196,18 +196,18 @@ Skip5:      EstimateTime(fc, Fnc, False)
                 temp1 = ".wav"
                 If InStr(LCase$(tmpLine), LCase$(Race(yy)), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp1), CompareMethod.Binary) = 0 Then
                     WriteToFile2(tmpLine & "&&C", SaveFile)
-                    GoTo Skip7
+                    Exit For
                 End If
             Next
-Skip7:      For T1 = 0 To UBound(Sex)
+            For T1 = 0 To UBound(Sex)
                 temp1 = "Item\ObjectComponents\HEAD"
                 temp2 = ".wav"
                 If InStr(LCase$(tmpLine), LCase$(Sex(T1)), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp1), CompareMethod.Binary) > 0 And InStr(LCase$(tmpLine), LCase$(temp2), CompareMethod.Binary) = 0 Then
                     WriteToFile2(tmpLine & "&&C", SaveFile)
-                    GoTo Skip8
+                    Exit For
                 End If
             Next
-Skip8:      EstimateTime(fc, Fnc, False)
+            EstimateTime(fc, TotalLines, False)
             fc += 1
         Loop
         FS.Close()

@@ -25,8 +25,8 @@ Module WDBClass1
         Dim b As String
         Dim c As String
         Dim d As String
-        Dim z As String
-        Dim f As String
+        Dim LayoutFile As String
+        Dim WDBDir As String
 
         Dim arr() As String
         Dim readstring, getstring As String
@@ -34,19 +34,19 @@ Module WDBClass1
         Dim thisItem As String
         Dim thisItem2 As String
 
-        Dim localTemp As String = LockForm.Text
+        Dim OldTitle As String = LockForm.Text
         LockForm.Text = LangClass1.GetLangValue("Loading")
         LockForm.Enabled = False
 
-        f = GlobalFunctions.GlobalPath & "\Data\WDB\"
+        WDBDir = GlobalFunctions.GlobalPath & "\Data\WDB\"
 
-        z = f & "Data.txt"
+        LayoutFile = WDBDir & "Data.txt"
         fs = New System.IO.FileStream(tFile, System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite)
         r = New System.IO.BinaryReader(fs)
         w = New System.IO.BinaryWriter(fs)
 
         Try
-            Dim sr As New System.IO.StreamReader(z)
+            Dim sr As New System.IO.StreamReader(LayoutFile)
             marker = 0
             ReDim WDBLayout(marker)
             While sr.EndOfStream = False
@@ -75,7 +75,7 @@ Module WDBClass1
                 fs.Close()
                 DoingWork = False
                 WDBLoaded = False
-                LockForm.Text = localTemp
+                LockForm.Text = OldTitle
                 LockForm.Enabled = True
                 Exit Sub
             End If
@@ -132,7 +132,7 @@ Module WDBClass1
                 End If
             Next
 
-            readstring = IO.Path.GetDirectoryName(z) & "\" & LoadFile
+            readstring = IO.Path.GetDirectoryName(LayoutFile) & "\" & LoadFile
             sr = New System.IO.StreamReader(readstring)
             marker = 0
             OtherList.Items.Clear()
@@ -205,8 +205,8 @@ Module WDBClass1
                 ' Field 2 must be numeric. It holds the record length counted from the end of that
                 ' 4-byte field. For example, field 2 at offset 28 with value 100 puts the next record
                 ' at 28 + 100 + 4 = 132.
-                Dim mins As Integer = Integer.Parse(WDB(marker, 2, 1)) + Integer.Parse(WDB(marker, 2, 2)) + 4
-                fs.Position = mins
+                Dim NextRecord As Integer = Integer.Parse(WDB(marker, 2, 1)) + Integer.Parse(WDB(marker, 2, 2)) + 4
+                fs.Position = NextRecord
                 MainList.Items.Add(readstring)
                 marker += 1
             End While
@@ -214,7 +214,7 @@ Module WDBClass1
             WDBCount = marker - 1
             fs.Close()
             DoingWork = False
-            LockForm.Text = localTemp
+            LockForm.Text = OldTitle
             LockForm.Enabled = True
             GlobalFunctions.Stats("Done Loading WDB")
         Catch ex As System.Exception
@@ -225,7 +225,7 @@ Module WDBClass1
             If DoingWork Then
                 DoingWork = False
                 WDBLoaded = False
-                LockForm.Text = localTemp
+                LockForm.Text = OldTitle
                 LockForm.Enabled = True
             End If
         End Try
@@ -243,9 +243,9 @@ Module WDBClass1
 
             ' Starts at 1, so field 0 (the label field) is never written.
             For marker As Integer = 1 To UBound(GoodFields)
-                Dim position As Integer = CInt(GoodFields(marker, 1))
-                Dim thisPosition As Integer = CInt(WDB(WdbNumber, position, 2))
-                readstring = Right(Left(DataString, position), 1)
+                Dim FieldSlot As Integer = CInt(GoodFields(marker, 1))
+                Dim thisPosition As Integer = CInt(WDB(WdbNumber, FieldSlot, 2))
+                readstring = Right(Left(DataString, FieldSlot), 1)
 
                 Select Case LCase(readstring)
                     ' Only "i" fields are written, as 4 bytes at the recorded offset, so the file

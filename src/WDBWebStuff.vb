@@ -24,7 +24,6 @@ Module WDBWebStuff
         For I = 0 To UBound(ChrData)
             ChrData(I, 2) = Nothing
         Next
-        I = 0
         For Each MyNode As XmlNode In xmlNodes
             itemId = CInt(MyNode.Attributes.GetNamedItem("id").Value)
             itemSlot = CInt(MyNode.Attributes.GetNamedItem("slot").Value)
@@ -32,8 +31,6 @@ Module WDBWebStuff
             ' Slot -1 goes to row 19, the ammo row; any other slot outside 0 to 19 throws.
             If itemSlot = -1 Then itemSlot = 19
             ChrData(itemSlot, 2) = itemId
-
-            I += 1
         Next
 
         tArmoryList.Items.Clear()
