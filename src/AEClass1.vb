@@ -34,17 +34,17 @@ Module AEClass1
     End Sub
 
     Sub LoadUpM2()
-        Dim MC As Integer
+        Dim LastLookup As Integer
 
         ' A header count above 36 would index past MyCheckBoxs. A count of zero runs no loop.
-        MC = AttachM2.M2File.Header.nAttachLookup.Value - 1
+        LastLookup = AttachM2.M2File.Header.nAttachLookup.Value - 1
 
         ' Boxes past this model's lookup count stay disabled even if a previous file enabled them.
         DisableAll()
 
-        For i = 0 To MC
+        For i = 0 To LastLookup
             MyCheckBoxs(i).Enabled = True
-            If Not AttachM2.M2File.AttachmentLookup(i).Value = -1 Then
+            If AttachM2.M2File.AttachmentLookup(i).Value <> -1 Then
                 'Attachement exsits
                 MyCheckBoxs(i).Checked = True
                 ' Tag "1"/"0" records the on/off state that CheckForDisabled later reads.
@@ -59,14 +59,14 @@ Module AEClass1
     End Sub
 
     Sub CheckForDisabled()
-        Dim MC As Integer
+        Dim LastLookup As Integer
 
-        MC = AttachM2.M2File.Header.nAttachLookup.Value - 1
+        LastLookup = AttachM2.M2File.Header.nAttachLookup.Value - 1
 
-        For i = 0 To MC
+        For i = 0 To LastLookup
             ' Only switched-off slots are written, as -1. Slots tagged "1" keep their value in
             ' memory.
-            If Not InStr(MyCheckBoxs(i).Tag, "0") = 0 Then
+            If InStr(MyCheckBoxs(i).Tag, "0") <> 0 Then
                 'Attachment is switched off
                 AttachM2.M2File.AttachmentLookup(i).Value = -1
 

@@ -29,9 +29,9 @@ Public Class AEFrm
     Private Sub MakeBoxs()
 
         'Init Vars
-        Dim WW, HH, ORX As Integer
+        Dim WW, HH, LeftMargin As Integer
         Dim BoxsWide As Integer
-        Dim VAL As Integer
+        Dim TopMargin As Integer
         Dim BoxsHight As Integer
         Dim ITH As Integer
         Dim CX, CY As Integer
@@ -39,12 +39,12 @@ Public Class AEFrm
         'Config Vars
         BoxsWide = 3
         BoxsHight = 12
-        ORX = 10
-        VAL = 20
+        LeftMargin = 10
+        TopMargin = 20
 
 
         'Process Vars
-        WW = CInt((AttachGroup.Width - (ORX * 2)) / BoxsWide)
+        WW = CInt((AttachGroup.Width - (LeftMargin * 2)) / BoxsWide)
         HH = 20
         ITH = 0
 
@@ -58,8 +58,8 @@ Public Class AEFrm
                 MyCheckBoxs(ITH).Parent = AttachGroup
 
                 'Set Settings (Top, Left, Width, text)
-                MyCheckBoxs(ITH).Top = VAL + (CY * HH)
-                MyCheckBoxs(ITH).Left = ORX + (CX * WW)
+                MyCheckBoxs(ITH).Top = TopMargin + (CY * HH)
+                MyCheckBoxs(ITH).Left = LeftMargin + (CX * WW)
                 MyCheckBoxs(ITH).Width = WW - 10
 
                 MyCheckBoxs(ITH).Text = AttachTranslate(ITH)
@@ -104,7 +104,7 @@ Public Class AEFrm
                     ' On cancel the box stays checked but its Tag stays "0", so saving still
                     ' writes -1.
                     If Not LKUP = -1 Then
-                        AttachM2.M2File.AttachmentLookup(BID).Value = CInt(LKUP)
+                        AttachM2.M2File.AttachmentLookup(BID).Value = LKUP
                         CType(sender, CheckBox).Tag = "1"
 
                     End If

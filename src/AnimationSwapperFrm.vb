@@ -88,12 +88,11 @@ Public Class AnimationSwapperFrm
     End Sub
 
     Private Sub SearchTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTo.KeyPress
-        ' Character 13 is Enter.
-        If Asc(e.KeyChar) = 13 Then SearchToSub()
+        If Asc(e.KeyChar) = Keys.Enter Then SearchToSub()
 
     End Sub
     Private Sub SearchFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchFrom.KeyPress
-        If Asc(e.KeyChar) = 13 Then SearchFromSub()
+        If Asc(e.KeyChar) = Keys.Enter Then SearchFromSub()
     End Sub
 
     Private Sub SearchFromBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchFromBT.Click

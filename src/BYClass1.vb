@@ -23,15 +23,15 @@ Module BYClass1
             BoneData = BinaryReader.ReadBytes(BoneSize)
             Dim Count As Integer = 0
 
-            For Each Dox As M2BoneSturct In BoneYardFromM2.M2File.Bones
+            For Each tBone As M2BoneSturct In BoneYardFromM2.M2File.Bones
                 ' BoneFix(i) follows FromFile's bone order and later fills ToFile's Bones(i).
                 ReDim Preserve BoneFix(Count)
 
                 ' Translation and scaling values are 3 four-byte items each, and rotation values are
                 ' 4.
-                BoneFix(Count).Translation = FillOffSetFix(3, FStream, Dox.AnimationBlock1)
-                BoneFix(Count).Rotation = FillOffSetFix(4, FStream, Dox.AnimationBlock2)
-                BoneFix(Count).Scaling = FillOffSetFix(3, FStream, Dox.AnimationBlock3)
+                BoneFix(Count).Translation = FillOffSetFix(3, FStream, tBone.AnimationBlock1)
+                BoneFix(Count).Rotation = FillOffSetFix(4, FStream, tBone.AnimationBlock2)
+                BoneFix(Count).Scaling = FillOffSetFix(3, FStream, tBone.AnimationBlock3)
                 Count += 1
             Next
         Finally
@@ -69,11 +69,11 @@ Module BYClass1
             BinaryReader = New System.IO.BinaryReader(FStream)
             BinaryWriter = New System.IO.BinaryWriter(FStream)
 
-            Dim Ending As Object = UBound(BoneFix)
-            Dim IntPer As Integer
-            Dim i As Object
-            IntPer = FStream.Length
-            FStream.Position = IntPer
+            Dim Ending As Integer = UBound(BoneFix)
+            Dim FileEnd As Integer
+            Dim i As Integer
+            FileEnd = FStream.Length
+            FStream.Position = FileEnd
             For i = 0 To Ending
                 ' Convert our data over
                 BoneYardToM2.M2File.Bones(i).AnimationBlock1.oInt.Value = FStream.Position

@@ -7,7 +7,7 @@ Module BakedNpcClass1
 
     Sub SearchforNpc(ByVal tResultBox As ListBox, ByVal tSearchFor As String)
         Dim ReadFile As StreamReader
-        Dim FoundItems As String
+        Dim tLine As String
         Dim FileLocation As String
 
         ' The search reads NPCs.txt under GlobalPath one line at a time, so every line of that
@@ -18,10 +18,10 @@ Module BakedNpcClass1
         tResultBox.Items.Clear()
 
         Do Until ReadFile.EndOfStream
-            FoundItems = ReadFile.ReadLine
+            tLine = ReadFile.ReadLine
             ' The match is a case-insensitive substring test. An empty search string matches every
             ' line.
-            If InStr(LCase(FoundItems), LCase(tSearchFor)) Then tResultBox.Items.Add(FoundItems)
+            If InStr(LCase(tLine), LCase(tSearchFor)) Then tResultBox.Items.Add(tLine)
         Loop
 
         ReadFile.Close()
@@ -45,8 +45,8 @@ Module BakedNpcClass1
     End Sub
 
     Function FindNpcTexture(ByVal tDisplayId As Integer) As String
-        Dim tR As Integer
-        Dim tF As Integer
+        Dim tExtraRefId As Integer
+        Dim tExtraRow As Integer
         '"int,int,int,int,float,int,string,string,string,int,int,int,int,int,int,int,int,int,int,int,int"
         '0 - ID
         '3 - Extended Display ID
@@ -54,44 +54,38 @@ Module BakedNpcClass1
         '0  - ID
         '20 - Baked Texture
 
-        tR = FindExtraRefId(tDisplayId)
+        tExtraRefId = FindExtraRefId(tDisplayId)
         ' This returns a row index, not an ID, so it can index InfoExtraArray directly.
-        tF = FindExtraOffset(tR)
+        tExtraRow = FindExtraOffset(tExtraRefId)
         ' -1 means no row matched, and there is no texture to give.
-        If tF = -1 Then Return ""
+        If tExtraRow = -1 Then Return ""
 
-        FindNpcTexture = InfoExtraArray(tF, 20)
+        FindNpcTexture = InfoExtraArray(tExtraRow, 20)
 
 
     End Function
 
 
-    Function FindExtraRefId(ByVal tDisplayId As Integer) As Object
-        Dim YesHe As Integer
-        Dim tB As Integer
+    Function FindExtraRefId(ByVal tDisplayId As Integer) As Integer
+        Dim Row As Integer
         FindExtraRefId = -1
 
-        tB = UBound(InfoArray)
-
-        For YesHe = 0 To tB
+        For Row = 0 To UBound(InfoArray)
             ' The first row whose ID matches wins.
-            If Integer.Parse(InfoArray(YesHe, 0)) = tDisplayId Then
-                FindExtraRefId = CInt(InfoArray(YesHe, 3))
+            If Integer.Parse(InfoArray(Row, 0)) = tDisplayId Then
+                FindExtraRefId = CInt(InfoArray(Row, 3))
                 Exit Function
             End If
         Next
     End Function
 
-    Function FindExtraOffset(ByVal ExtraRefId As Integer) As Object
-        Dim YesHe As Integer
-        Dim tB As Integer
+    Function FindExtraOffset(ByVal ExtraRefId As Integer) As Integer
+        Dim Row As Integer
         FindExtraOffset = -1
 
-        tB = UBound(InfoExtraArray)
-
-        For YesHe = 0 To tB
-            If Integer.Parse(InfoExtraArray(YesHe, 0)) = ExtraRefId Then
-                FindExtraOffset = YesHe
+        For Row = 0 To UBound(InfoExtraArray)
+            If Integer.Parse(InfoExtraArray(Row, 0)) = ExtraRefId Then
+                FindExtraOffset = Row
                 Exit Function
             End If
         Next

@@ -51,8 +51,7 @@ Public Class BakedNpcFrm
     End Sub
 
     Private Sub SearchTxT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTxT.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then SearchClick()
+        If Asc(e.KeyChar) = Keys.Enter Then SearchClick()
     End Sub
 
     Private Sub MaleBlp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MaleBlp.KeyPress
@@ -67,8 +66,7 @@ Public Class BakedNpcFrm
     Private Sub OpenFolderBt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFolderBt.Click
         Dim tResult As Integer
         tResult = FB1.ShowDialog
-        ' 1 is DialogResult.OK.
-        If tResult = 1 Then
+        If tResult = Windows.Forms.DialogResult.OK Then
             DataPath.Text = FB1.SelectedPath
         End If
     End Sub

@@ -40,7 +40,6 @@ Module CSVConvertClass1
     End Sub
 
     Function RemoveBrackets(ByVal InputText As String) As String
-        Dim pstALeft As String
         Dim iLoc As Integer
 
         If InStr(InputText, "[") = 0 Then
@@ -49,8 +48,7 @@ Module CSVConvertClass1
         Else
             iLoc = InStr(InputText, "[")
             ' InStr is 1-based: "ab[c" gives 3, keeping "ab".
-            pstALeft = Left(InputText, iLoc - 1)
-            RemoveBrackets = pstALeft
+            RemoveBrackets = Left(InputText, iLoc - 1)
             Exit Function
         End If
 

@@ -1,14 +1,14 @@
 Imports System.IO
 
 Module MFClass
-    Public SwapDBCData(,) As String
+    Public ItemDisplayData(,) As String
     Public ItemInfoArray(,) As String
 
     Public Sub LoadFindModelIntoArray()
         Dim temp, tempstr() As String
         Dim x, i As Integer
 
-        SwapDBCData = LoadIntoArray(GlobalPath & "\data\Batch\ItemDisplayInfo.dbc", "int,string,string,string,string,string,int,int,int,int,int,int,int,int,string,string,string,string,string,string,string,string,int")
+        ItemDisplayData = LoadIntoArray(GlobalPath & "\data\Batch\ItemDisplayInfo.dbc", "int,string,string,string,string,string,int,int,int,int,int,int,int,int,string,string,string,string,string,string,string,string,int")
 
         x = CountLines(GlobalPath & "\Data\Batch\items.txt") - 1
         ' Rows run 0 to x and one row is filled per line read; columns 1 to 3 hold the first three
@@ -54,23 +54,23 @@ Module MFClass
     End Function
 
     Public Function FindModelPath(ByVal tModelId As Integer, ByVal tItemSlot As Integer) As String
-        Dim SearchString, Temp As String
+        Dim BasePath, SlotFolder As String
         Dim z As Integer
-        For z = 0 To UBound(SwapDBCData)
+        For z = 0 To UBound(ItemDisplayData)
 
             ' First matching display id wins; a non-numeric id throws.
-            If tModelId = Integer.Parse(SwapDBCData(z, 0)) Then
-                SearchString = "Item\ObjectComponents\"
+            If tModelId = Integer.Parse(ItemDisplayData(z, 0)) Then
+                BasePath = "Item\ObjectComponents\"
                 Select Case tItemSlot
-                    Case 24 : Temp = "ammo\"
-                    Case 1 : Temp = "head\"
-                    Case 14 : Temp = "shield\"
-                    Case 3 : Temp = "shoulder\"
-                    Case Else : Temp = "weapon\"
+                    Case 24 : SlotFolder = "ammo\"
+                    Case 1 : SlotFolder = "head\"
+                    Case 14 : SlotFolder = "shield\"
+                    Case 3 : SlotFolder = "shoulder\"
+                    Case Else : SlotFolder = "weapon\"
                 End Select
-                If Len(SwapDBCData(z, 1)) > 0 Then
+                If Len(ItemDisplayData(z, 1)) > 0 Then
                     ' Replace is case-sensitive here, e.g. "helm.mdx" becomes "helm.M2".
-                    Return SearchString & Temp & Replace(SwapDBCData(z, 1), "mdx", "M2")
+                    Return BasePath & SlotFolder & Replace(ItemDisplayData(z, 1), "mdx", "M2")
                 Else
                     Return "No Model for This"
                 End If

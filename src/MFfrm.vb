@@ -32,8 +32,7 @@ Public Class MFfrm
     End Sub
 
     Private Sub Modeltxt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Modeltxt.KeyPress
-        ' 13 is Enter.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             FindText()
         End If
     End Sub

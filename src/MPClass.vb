@@ -3,31 +3,30 @@ Module MPClass
     Sub SaveToM2File(ByVal tPath As String, ByVal Bone As Integer, ByVal tX As Single, ByVal tY As Single, _
                               ByVal tZ As Single)
 
-        Dim lLookupsCount As Integer
-        Dim lLookupsIndex As Integer
+        Dim lAttachmentsOfs As Integer
+        Dim lAttachLookupOfs As Integer
         Dim lType As Short = 0
         Dim lUnknown As Integer = 0
-        Dim lBone As Integer = Bone
 
         Dim nFile As New System.IO.FileStream(tPath, IO.FileMode.Open, IO.FileAccess.ReadWrite)
         Dim binReader As New System.IO.BinaryReader(nFile)
         Dim binWriter As New System.IO.BinaryWriter(nFile)
 
         Try
-            nFile.Position = 264 ' nLookupsCount
-            lLookupsCount = binReader.ReadInt32
-            nFile.Position = 272 ' nLookupsIndex
-            lLookupsIndex = binReader.ReadInt32
+            nFile.Position = 264 ' ofsAttachments
+            lAttachmentsOfs = binReader.ReadInt32
+            nFile.Position = 272 ' ofsAttachLookup
+            lAttachLookupOfs = binReader.ReadInt32
 
-            nFile.Position = lLookupsIndex
+            nFile.Position = lAttachLookupOfs
             binWriter.Write(lType)
 
             ' The value read from offset 264 is used as the record's file position; the record is a
             ' 4-byte zero, the bone, then X, Y, Z, 20 bytes in all.
-            nFile.Position = lLookupsCount
+            nFile.Position = lAttachmentsOfs
             ' This Int32 zero is the type field ReadM2File checks, so the saved values read back.
             binWriter.Write(lUnknown)
-            binWriter.Write(lBone)
+            binWriter.Write(Bone)
             binWriter.Write(tX)
             binWriter.Write(tY)
             binWriter.Write(tZ)
@@ -39,8 +38,8 @@ Module MPClass
 
     Sub ReadM2File(ByVal tPath As String, ByVal tBone As TextBox, ByVal tX As TextBox, ByVal tY As TextBox, ByVal tZ As TextBox)
 
-        Dim lLookupsCount As Integer
-        Dim lLookupsIndex As Integer
+        Dim lAttachmentsOfs As Integer
+        Dim lAttachLookupOfs As Integer
         Dim lType As Integer
 
         Dim nFile As New System.IO.FileStream(tPath, IO.FileMode.Open, IO.FileAccess.ReadWrite)
@@ -48,17 +47,17 @@ Module MPClass
         Dim binWriter As New System.IO.BinaryWriter(nFile)
 
         Try
-            nFile.Position = 264 ' nLookupsCount
-            lLookupsCount = binReader.ReadInt32
-            nFile.Position = 272 ' nLookupsIndex
-            lLookupsIndex = binReader.ReadInt32
-            nFile.Position = lLookupsCount
+            nFile.Position = 264 ' ofsAttachments
+            lAttachmentsOfs = binReader.ReadInt32
+            nFile.Position = 272 ' ofsAttachLookup
+            lAttachLookupOfs = binReader.ReadInt32
+            nFile.Position = lAttachmentsOfs
             lType = binReader.ReadInt32
 
             ' Any nonzero type shows "??" and leaves the bone box unchanged.
             If lType = 0 Then
                 ' Skips the 4-byte type field; X, Y, Z follow the bone as Singles.
-                nFile.Position = lLookupsCount + 4
+                nFile.Position = lAttachmentsOfs + 4
                 tBone.Text = CStr(binReader.ReadInt32)
                 tX.Text = CStr(binReader.ReadSingle)
                 tY.Text = CStr(binReader.ReadSingle)

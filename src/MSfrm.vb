@@ -56,10 +56,10 @@ Public Class MSfrm
     End Sub
 
     Private Sub SearchFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchFrom.KeyPress
-        If Asc(e.KeyChar) = 13 Then SearchList(SearchFrom, FromList)
+        If Asc(e.KeyChar) = Keys.Enter Then SearchList(SearchFrom, FromList)
     End Sub
 
     Private Sub SearchTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTo.KeyPress
-        If Asc(e.KeyChar) = 13 Then SearchList(SearchTo, ToList)
+        If Asc(e.KeyChar) = Keys.Enter Then SearchList(SearchTo, ToList)
     End Sub
 End Class

@@ -59,7 +59,7 @@ Module ZoneNameClass1
 
 
     Sub LoadZoneData()
-        Dim DBCPath As Object
+        Dim DBCPath As String
         DBCPath = GlobalPath & "\data\DBC\AreaTable.dbc"
         AreaTableData = LoadIntoArray2(DBCPath, "int,int,int,int,int,int,int,int,int,int,int,string,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,int,float,float")
     End Sub
@@ -84,8 +84,8 @@ Module ZoneNameClass1
         Dim MyReader As IO.BinaryReader
         Dim MyWriter As IO.BinaryWriter
         Dim NewStringBlockSize As Integer
-        Dim RecordSize As Integer
-        Dim StringBlockOffset As Integer
+        Dim NewStringOffset As Integer
+        Dim FileEnd As Integer
 
         Dim myFileStream As New System.IO.FileStream(WorkFile, IO.FileMode.Open, IO.FileAccess.ReadWrite)
 
@@ -96,22 +96,22 @@ Module ZoneNameClass1
             Blank = 0
 
             ' The new string is appended at the end of the file, past the existing string block.
-            StringBlockOffset = myFileStream.Length
+            FileEnd = myFileStream.Length
 
             ' Example: a 400-byte block plus "Foo" becomes 400 + 3 + 1 = 404. This count holds only
             ' because WriteString emits one byte per character.
             NewStringBlockSize = AreaTableHeader.StringBlockSize + Len(tText) + 1 ' 1 separator after each string
             ' This is the new string's position inside the string block. For example, a block starting
             ' at 1000 in a 1500-byte file gives 500, which is stored in the record at tOffset.
-            RecordSize = StringBlockOffset - AreaTableHeader.StringBlockOffset
+            NewStringOffset = FileEnd - AreaTableHeader.StringBlockOffset
 
             ' Offset 16 holds the header's string block size. It is rewritten so the size covers the
             ' string appended below.
             myFileStream.Position = 16
             MyWriter.Write(NewStringBlockSize)
             myFileStream.Position = tOffset
-            MyWriter.Write(RecordSize)
-            myFileStream.Position = StringBlockOffset
+            MyWriter.Write(NewStringOffset)
+            myFileStream.Position = FileEnd
 
             WriteString(tText, MyWriter)
             MyWriter.Write(Blank)
@@ -122,11 +122,11 @@ Module ZoneNameClass1
     End Sub
 
     Sub WriteString(ByVal tText As String, ByVal MyWriter As IO.BinaryWriter)
-        Dim Writer As Int32
+        Dim Index As Int32
         Dim ChrWorking As String
         Dim ByteGot As Byte
-        For Writer = 0 To tText.Length - 1
-            ChrWorking = tText.Substring(Writer, 1)
+        For Index = 0 To tText.Length - 1
+            ChrWorking = tText.Substring(Index, 1)
             ' Asc gives a single-byte code-page value, so each character becomes exactly one byte.
             ByteGot = Asc(ChrWorking)
             MyWriter.Write(ByteGot)

@@ -89,7 +89,7 @@ Public Class ZoneNameFrm
     ''' <summary>
     ''' Field 0 of the selected entry is copied into ChangeText so the user edits the current name.
     ''' </summary>
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainList.SelectedIndexChanged
+    Private Sub MainList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainList.SelectedIndexChanged
 
         '============================================================
         'Description	: Shows the current zone name into the changer
@@ -129,8 +129,8 @@ Public Class ZoneNameFrm
         'Date Revised	: Never
         '============================================================
 
-        If Asc(e.KeyChar) = 13 Then
-            ' Character 13 is Enter, so pressing Enter takes the same path as the Change button.
+        If Asc(e.KeyChar) = Keys.Enter Then
+            ' Pressing Enter takes the same path as the Change button.
             ChangeClick()
         End If
     End Sub
@@ -144,8 +144,8 @@ Public Class ZoneNameFrm
         'Date Revised	: Never
         '============================================================
 
-        If Asc(e.KeyChar) = 13 Then
-            ' Character 13 is Enter, so pressing Enter takes the same path as the Search button.
+        If Asc(e.KeyChar) = Keys.Enter Then
+            ' Pressing Enter takes the same path as the Search button.
             SearchForZoneButton()
         End If
 
