@@ -50,38 +50,10 @@ Public Class AnimationSwapperFrm
     End Sub
 
     Public Sub SearchToSub()
-        If Len(SearchTo.Text) > 0 Then
-            Dim FoundIt As Integer = -1
-            ' When the current selection already matches, the search resumes after it, e.g. a
-            ' match at index 4 makes the scan start at 5. This lets repeated searches step through
-            ' matches.
-            If InStr(LCase(ToList.Text), LCase(SearchTo.Text)) Then
-                FoundIt = ToList.SelectedIndex
-            End If
-            ' There is no wrap to the top, so the message shows once no later item matches.
-            For n = FoundIt + 1 To ToList.Items.Count - 1
-                If InStr(LCase(ToList.Items(n)), LCase(SearchTo.Text)) Then
-                    ToList.SelectedIndex = n
-                    Return
-                End If
-            Next
-            MsgBox(LangClass1.GetLangValue("GeneralMess23"))
-        End If
+        SearchList(SearchTo, ToList)
     End Sub
     Public Sub SearchFromSub()
-        If Len(SearchFrom.Text) > 0 Then
-            Dim FoundIt As Integer = -1
-            If InStr(LCase(FromList.Text), LCase(SearchFrom.Text)) Then
-                FoundIt = FromList.SelectedIndex
-            End If
-            For n = FoundIt + 1 To FromList.Items.Count - 1
-                If InStr(LCase(FromList.Items(n)), LCase(SearchFrom.Text)) Then
-                    FromList.SelectedIndex = n
-                    Return
-                End If
-            Next
-            MsgBox(LangClass1.GetLangValue("GeneralMess23"))
-        End If
+        SearchList(SearchFrom, FromList)
     End Sub
     Private Sub SearchToBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToBT.Click
         SearchToSub()

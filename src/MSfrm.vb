@@ -29,24 +29,6 @@ Public Class MSfrm
         YourDone()
     End Sub
 
-    Private Sub SearchList(ByVal SearchBox As TextBox, ByVal List As ListBox)
-        If Len(SearchBox.Text) > 0 Then
-            Dim FoundIt As Integer = -1
-            ' A search from a matching selection resumes after it, so repeated searches step
-            ' through the matches.
-            If InStr(LCase(List.Text), LCase(SearchBox.Text)) Then
-                FoundIt = List.SelectedIndex
-            End If
-            For n = FoundIt + 1 To List.Items.Count - 1
-                If InStr(LCase(List.Items(n)), LCase(SearchBox.Text)) Then
-                    List.SelectedIndex = n
-                    Return
-                End If
-            Next
-            MsgBox(LangClass1.GetLangValue("GeneralMess23"))
-        End If
-    End Sub
-
     Private Sub SearchFromBT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchFromBT.Click
         SearchList(SearchFrom, FromList)
     End Sub

@@ -80,4 +80,26 @@ Module Mics_Functions
         End Try
         Return ReturnValue
     End Function
+
+    ''' <summary>
+    ''' Selects the next item of List that contains the text of SearchBox, ignoring case.
+    ''' </summary>
+    Public Sub SearchList(ByVal SearchBox As TextBox, ByVal List As ListBox)
+        If Len(SearchBox.Text) > 0 Then
+            Dim FoundIt As Integer = -1
+            ' A search from a matching selection resumes after it, so repeated searches step
+            ' through the matches.
+            If InStr(LCase(List.Text), LCase(SearchBox.Text)) Then
+                FoundIt = List.SelectedIndex
+            End If
+            ' There is no wrap to the top, so the message shows once no later item matches.
+            For n = FoundIt + 1 To List.Items.Count - 1
+                If InStr(LCase(List.Items(n)), LCase(SearchBox.Text)) Then
+                    List.SelectedIndex = n
+                    Return
+                End If
+            Next
+            MsgBox(LangClass1.GetLangValue("GeneralMess23"))
+        End If
+    End Sub
 End Module
